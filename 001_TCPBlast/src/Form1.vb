@@ -259,7 +259,7 @@ Public Class Form1
 
                 ' Every reply row starts with "A" and part of the request, followed by the canned
                 ' row.
-                Dim sendMSG2 As String = "A" & bytMid(strReceived, 2, Len(strReceived) - 1) & RT
+                Dim sendMSG2 As String = "A" & bytMid(strReceived, 2, bytLen(strReceived) - 1) & RT
 
                 TextBox2.Text = TextBox2.Text & Cnt(IDX) & ":" & sendMSG2 & vbNewLine
 

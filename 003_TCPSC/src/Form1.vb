@@ -247,7 +247,7 @@ Public Class Form1
                             intMsgLen = .Read(bytRcvDt, 0, bytRcvDt.Length)          '基本的に４０バイト
                             'バッファを文字列に変換
                             strMsg = _
-                                System.Text.Encoding.Default.GetString(bytRcvDt).Substring(0, intMsgLen)
+                                System.Text.Encoding.Default.GetString(bytRcvDt, 0, intMsgLen)
                         Else
                             ' Until the first Read, strMsg is Nothing and the loop keeps polling
                             ' the stream. The request is handled at the first check that finds no
@@ -279,7 +279,7 @@ Public Class Form1
                                         ' replaced by "A", followed by the selected record. For an
                                         ' RK request for unit 0001, the reply starts with "AK
                                         ' 0001".
-                                        Dim sndmsg As String = "A" & bytMid(strMsg, 2, Len(strMsg) - 1) & Key
+                                        Dim sndmsg As String = "A" & bytMid(strMsg, 2, bytLen(strMsg) - 1) & Key
                                         ' The number shown is the row index before it is advanced.
                                         TextBox2.AppendText(Cnt(CCC) & ":" & sndmsg & vbCr & vbCrLf)
                                         If Cmd = "WK    " Then

@@ -15,8 +15,8 @@ Public Class Form1
     Dim KNC As String = "0001"
     Dim KS() As String = {"RK    ", "RE    ", "RFD   ", "RD    ", "RFS   ", "RS    ", "WK    ", "WS    "}
     Dim DT()() As String = New String(7)() {
-                {"ZZ 499   温湿度ＴＴＭ００２　1X-00001  "},
-                {"ZZ 499   00201Thi 高温異常                                高温異常            2N", _
+                New String() {"ZZ 499   温湿度ＴＴＭ００２　1X-00001  "},
+                New String() {"ZZ 499   00201Thi 高温異常                                高温異常            2N", _
                  "ZZ 499   00202Tlo 低温異常                                低温異常            2N", _
                  "ZZ 499   00203Whi 高湿異常                                高湿異常            2N", _
                  "ZZ 499   00204Wlo 低湿異常                                低湿異常            2N", _
@@ -24,7 +24,7 @@ Public Class Form1
                  "ZZ 499   00206TST 温度センサーショート                    温Ｃ接触            3N", _
                  "ZZ 499   00207WCT 湿度センサー断線                        湿Ｃ断線            3N", _
                  "ZZ 499   00208WST 湿度センサーショート                    湿Ｃ接触            3Y"},
-                {"ZZ 499   00201TMP   0010071SY  温度                0101Y#00F温度                          N", _
+                New String() {"ZZ 499   00201TMP   0010071SY  温度                0101Y#00F温度                          N", _
                  "ZZ 499   00202WET   0080071SY  湿度                0201N#6F0湿度                          N", _
                  "ZZ 499   00203STU   0150071SY  上限温度            0303N    上限温度                      N", _
                  "ZZ 499   00204STD   0220071SY  下限温度            0403Y    下限温度                      N", _
@@ -34,7 +34,7 @@ Public Class Form1
                  "ZZ 499   00208ER2   0470040AY  警報2               0804N    警報2                         N", _
                  "ZZ 499   00209ER3   0510040AY  警報3               0904N    警報3                         N", _
                  "ZZ 499   00210ER4   0550040AY  警報4               1004N    警報4                         Y"},
-                {"+0180℃+0800％+0200℃+0170℃+0900％+0700％                ", _
+                New String() {"+0180℃+0800％+0200℃+0170℃+0900％+0700％                ", _
                  "+0185℃+0850％+0200℃+0170℃+0900％+0700％                ", _
                  "+0190℃+0900％+0200℃+0170℃+0900％+0700％Whi             ", _
                  "+0195℃+0901％+0200℃+0170℃+0900％+0700％Whi             ", _
@@ -63,13 +63,13 @@ Public Class Form1
                  "+0190℃+0800％+0200℃+0170℃+0900％+0700％                ", _
                  "+0180℃+0850％+0200℃+0170℃+0900％+0700％                ", _
                  "+0190℃+0820％+0200℃+0170℃+0900％+0700％                "},
-                {"ZZ 499   00201STU   0010071S030上限温度設定        設定警報上限温度              N", _
+                New String() {"ZZ 499   00201STU   0010071S030上限温度設定        設定警報上限温度              N", _
                  "ZZ 499   00202STD   0080071S040下限温度設定        設定警報下限温度              N", _
                  "ZZ 499   00203SWU   0150071S050上限湿度設定        設定警報上限湿度              N", _
                  "ZZ 499   00204SWD   0220071S060下限湿度設定        設定警報下限湿度              Y"},
-                {"+0200℃+0170℃+0900％+0700％"},
-                {""},
-                {""}
+                New String() {"+0200℃+0170℃+0900％+0700％"},
+                New String() {""},
+                New String() {""}
                 }
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Button1.Enabled = False
@@ -103,7 +103,7 @@ Public Class Form1
                     Dim MX() As Integer = {0, 7, 9, 0, 3, 0, 0, 0}
                     'クライアントの接続をチェックし、反応があったら処理を変える
                     Dim TK As String
-                    Dim ms As Integer = 27
+                    Dim ms As Integer = 28
                     ' One request is answered per accepted connection, then the client is closed.
                     While True
                         'データを受信する
@@ -135,7 +135,7 @@ Public Class Form1
                                 If ix >= 0 Then
                                     While True
                                         strRec = DT(ix)(Cnt(ix))
-                                        Dim strDataSend As String = "A" & bytMid(strDataReceived, 2, Len(strDataReceived) - 1) & strRec
+                                        Dim strDataSend As String = "A" & bytMid(strDataReceived, 2, bytLen(strDataReceived) - 1) & strRec
                                         TextBox2.AppendText(Cnt(ix) & ":" & strDataSend & vbCr & vbCrLf)
                                         ' A WK request replaces the stored identity, so later RK
                                         ' replies and the panel show what was written. The first
@@ -149,8 +149,8 @@ Public Class Form1
                                         'データを送信する
                                         .Write(ioSendBuffer, 0, ioSendBuffer.Length)
                                         ' RD answers one reading per request and moves to the
-                                        ' next. With ms = 27 the index runs 0, 1, ... 27 and then
-                                        ' wraps to 0.
+                                        ' next. With ms = 28 the index runs 0, 1, ... 28 (the last
+                                        ' of the 29 rows) and then wraps to 0.
                                         If ix = 3 Then
                                             Cnt(3) = Cnt(3) + 1
                                             If Cnt(3) > ms Then
