@@ -24,7 +24,7 @@ Public Class Form1
     Dim Cnt() As Integer = {0, 0, 0, 0, 0, _
                             0, 0, 0, 0, 0, _
                             0, 0, 0, 0, 0, _
-                            0, 0, 0, 0, 0, 0}
+                            0, 0, 0, 0, 0, 0, 0}
 
     Dim CntDMax As Integer = 71 '『機器状態取得』の最大件数
 
@@ -706,6 +706,7 @@ Public Class Form1
         '↑TCPオフジェクトの確認
 
         objTcpClient = objTcpListener.AcceptTcpClient
+        strReceivedData = Nothing
 
         '受信ストリームの確立
         objNetworkStream = objTcpClient.GetStream
