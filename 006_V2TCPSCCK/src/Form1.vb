@@ -722,8 +722,7 @@ Public Class Form1
                     'データをラッチ 5/27日
                     strReceivedData = _
                         System.Text.Encoding.Default.GetString _
-                            (bytReceiveBuffer).Substring _
-                                (0, intReceiveLength)
+                            (bytReceiveBuffer, 0, intReceiveLength)
 
                 Else
 
