@@ -60,9 +60,9 @@ Partial Public Class Form1
         Loop Until i > 6
         IPAddBox.Text = bytMid(MyHostName, 1, InStrRev(MyHostName, ".")) & "xxx"
 
-        ' Change(-1, -1) leaves the timer created but stopped. TimerTask runs only after another
+        ' Change(-1, -1) leaves the timer created but stopped. ThTimerRcv_Tick runs only after another
         ' Change call starts it.
-        ThTimer = New System.Threading.Timer(AddressOf TimerTask)
+        ThTimer = New System.Threading.Timer(AddressOf ThTimerRcv_Tick)
         ThTimer.Change(-1, -1)
 
     End Sub

@@ -196,7 +196,7 @@ Loop1:
 											FTPUSID.BackColor = Color.Gray
 											FTPPW.BackColor = Color.Gray
 											Port3.Text = bytMid(TextBox12.Text, 36, 5)
-											FTPPas.Text = bytMid(TextBox12.Text, 51, 20)
+											FTPPas.Text = bytMid(TextBox12.Text, 61, 20)
 											FTPUSID.Text = bytMid(TextBox12.Text, 41, 10)
 											FTPPW.Text = bytMid(TextBox12.Text, 51, 10)
 										End If

@@ -37,7 +37,7 @@ Partial Public Class Form1
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents LabelFuk As System.Windows.Forms.Label
+    Friend WithEvents LabelEvrizo As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents WNBox As System.Windows.Forms.TextBox

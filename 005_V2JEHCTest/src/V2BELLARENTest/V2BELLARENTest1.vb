@@ -1,33 +1,6 @@
-Namespace V2BELLARENTest
-Partial Public Class V2BELLARENTest1
+Namespace V2JEHCTest
+Partial Public Class V2JEHCTest1
     Inherits System.Windows.Forms.Form
-
-    Friend WithEvents MonitorGrid As System.Windows.Forms.DataGridView
-    Friend WithEvents SMonitorGrid As System.Windows.Forms.DataGridView
-
-#Region "変数宣言"
-
-    '***フォーマットを記録するデータテーブル
-    Private FormatDataTable As DataTable
-
-    '***モニタすべき項目を記録するデータテーブル
-    Private MonDataTable As DataTable
-    Private MonDataRow As DataRow
-
-    Private ColumnStyle() As DataGridViewContentAlignment
-
-    '***SMonします・・Sですよ！
-    Private SMonDataTable As DataTable
-    Private SMonDataRow As DataRow
-    Private sColumnStyle() As DataGridViewContentAlignment
-
-    '***エラーを記録するデータテーブル
-    Private ErrorDataTable As DataTable
-
-    '***設定変更を記録するデータテーブル
-    Private SettingDataTable As DataTable
-
-#End Region
 
 #Region "シーケンサモニタリングモジュール"
     ''' <summary>

@@ -2,8 +2,8 @@ Option Strict Off
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices
 
-Namespace V2BELLARENTest
-Partial Public Class V2BELLARENTest2
+Namespace V2JEHCTest
+Partial Public Class V2JEHCTest2
     Inherits System.Windows.Forms.Form
 
     Private Sub CmdChk4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdChk4.Click
@@ -19,7 +19,7 @@ Partial Public Class V2BELLARENTest2
 
         'チェックスタート
 
-        If CType(Owner, V2BELLARENTest1).SetAreaGrid.RowCount = 0 Then
+        If CType(Owner, V2JEHCTest1).SetAreaGrid.RowCount = 0 Then
             ' ErrMsg is cleared only after each row, so this message is logged with row 1's line.
             ' It is not shown when the format table has no rows.
             ErrMsg += "** 設定範囲データーが、読み込まれていない。 / " & vbNewLine
@@ -66,13 +66,13 @@ Partial Public Class V2BELLARENTest2
                 If btext = "" Then
                     ErrMsg += "変数が、設定されていない。  / " & vbNewLine
                 End If
-                If CType(Owner, V2BELLARENTest1).SetAreaGrid.Rows.Count > 0 Then
+                If CType(Owner, V2JEHCTest1).SetAreaGrid.Rows.Count > 0 Then
                     Dim kms As Integer
                     kms = 0
                     ' Late-bound access to the owner's bound table. Option Strict Off allows it.
                     ' The trimmed variable name is matched against column 1, and the first match
                     ' ends the search.
-                    For Each DR As DataRow In CType(Owner, V2BELLARENTest1).SetAreaGrid.DataSource.Rows
+                    For Each DR As DataRow In CType(Owner, V2JEHCTest1).SetAreaGrid.DataSource.Rows
                         If Trim(DR(1)) = btext Then
                             kms = 1
                             Exit For
@@ -146,34 +146,34 @@ Partial Public Class V2BELLARENTest2
                     Dim bValue As Integer = Trim(DRow(9))
                     ' Linked sub n is compared with SettingGrid row n-1. Values outside 1 to
                     ' RowCount-1 skip the reference comparison without a message.
-                    If bValue < CType(Owner, V2BELLARENTest1).SettingGrid.RowCount And bValue > 0 Then
-                        buhin = CType(Owner, V2BELLARENTest1).SettingGrid.Item(3, bValue - 1).Value
+                    If bValue < CType(Owner, V2JEHCTest1).SettingGrid.RowCount And bValue > 0 Then
+                        buhin = CType(Owner, V2JEHCTest1).SettingGrid.Item(3, bValue - 1).Value
                         If bValue <> CInt(buhin) Then
                             ErrMsg += "設定Formatのサブが、連番になっていない。  / "
                         End If
-                        stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(4, bValue - 1).Value
+                        stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(4, bValue - 1).Value
                         ' Attribute, decimals, length, short name and full name are compared only
                         ' when the variable name matches. A name mismatch gives a single message.
                         If btext <> Trim(stext) Then
                             ErrMsg += "設定Formatの変数と変数名が異なる。  / "
                         Else
-                            stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(8, bValue - 1).Value
+                            stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(8, bValue - 1).Value
                             If stext <> DRow(8) Then
                                 ErrMsg += "変数（" & btext & "）の、属性が設定Formatと異なる。 / " & vbNewLine
                             End If
-                            stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(7, bValue - 1).Value
+                            stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(7, bValue - 1).Value
                             If stext <> DRow(7) Then
                                 ErrMsg += "変数（" & btext & "）の、小数が設定Formatと異なる。 / " & vbNewLine
                             End If
-                            stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(6, bValue - 1).Value
+                            stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(6, bValue - 1).Value
                             If stext <> DRow(6) Then
                                 ErrMsg += "変数（" & btext & "）の、長さが設定Formatと異なる。 / " & vbNewLine
                             End If
-                            stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(11, bValue - 1).Value
+                            stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(11, bValue - 1).Value
                             If stext <> DRow(11) Then
                                 ErrMsg += "変数（" & btext & "）の、略名が設定Formatと異なる。 / " & vbNewLine
                             End If
-                            stext = CType(Owner, V2BELLARENTest1).SettingGrid.Item(12, bValue - 1).Value
+                            stext = CType(Owner, V2JEHCTest1).SettingGrid.Item(12, bValue - 1).Value
                             If stext <> DRow(12) Then
                                 ErrMsg += "変数（" & btext & "）の、正式名称が設定Formatと異なる。 / " & vbNewLine
                             End If

@@ -5,17 +5,9 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.ComponentModel
 
-Namespace V2BELLARENTest
-Partial Public Class V2BELLARENTest2
+Namespace V2JEHCTest
+Partial Public Class V2JEHCTest2
     Inherits System.Windows.Forms.Form
-
-    'コントロールの追加
-    Friend WithEvents CmdChk6 As System.Windows.Forms.Button
-    Friend WithEvents RCPDClearButton As System.Windows.Forms.Button
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents CmdCSVRD As System.Windows.Forms.Button
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents BtnMod4 As System.Windows.Forms.Button
 
     '変数定義
     'コマンド
@@ -83,7 +75,7 @@ Partial Public Class V2BELLARENTest2
     Dim RCPDTableSSU(20) As Int32
 
     'スレッドで使うコントロール
-    Private Shared _V2BELLARENTest2Instance As System.Windows.Forms.Form
+    Private Shared _V2JEHCTest2Instance As System.Windows.Forms.Form
     'スレッドセーフな値設定
     Private SendTextboxDelegate As New SetSendTextBoxDelegate(AddressOf SetSendTextBox)
     Private RecvTextboxDelegate As New SetRecvTextBoxDelegate(AddressOf SetRecvTextBox)
@@ -102,12 +94,12 @@ Partial Public Class V2BELLARENTest2
     ''' Shared across all forms. The setter only accepts this form type, so the cast in the getter
     ''' cannot fail on a value set through it.
     ''' </summary>
-    Public Shared Property V2BELLARENTest2Instance() As V2BELLARENTest2
+    Public Shared Property V2JEHCTest2Instance() As V2JEHCTest2
         Get
-            Return CType(_V2BELLARENTest2Instance, V2BELLARENTest2)
+            Return CType(_V2JEHCTest2Instance, V2JEHCTest2)
         End Get
-        Set(ByVal value As V2BELLARENTest2)
-            _V2BELLARENTest2Instance = value
+        Set(ByVal value As V2JEHCTest2)
+            _V2JEHCTest2Instance = value
         End Set
     End Property
 
@@ -136,13 +128,19 @@ Partial Public Class V2BELLARENTest2
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
+        ' As on the main form: where Mono's stand-in font is taller than the designer's rows, a cell
+        ' whose text does not fit is painted empty, so rows and headers are made a text line high.
+        For Each grid As DataGridView In New DataGridView() {RCPIFMTGrid, RCPDFMTGrid, RCPIGrid, RCPDGrid}
+            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
+            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
+        Next
         KNO.Text = Pkno
         ComNo = Pkno
         IPAddBox.Text = Pipadd
         ' Parse throws FormatException for a malformed address, before any table is built.
         IpAddr = System.Net.IPAddress.Parse(Pipadd)
         Port2.Text = Pport2
-        ' Port1 is kept as text and only handed on to V2BELLARENTest4. Port2 is the port this form
+        ' Port1 is kept as text and only handed on to V2JEHCTest4. Port2 is the port this form
         ' uses.
         Port1 = Pport1               '2015.2.16
         intPortNo = Pport2
@@ -178,13 +176,13 @@ Partial Public Class V2BELLARENTest2
         gDriveMode = "RFRI  "
         gText2 = ""
         Send2()
-        RCPIFMTGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+        If RCPIFMTGrid.RowCount > 0 Then RCPIFMTGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
     End Sub
     Private Sub CmdRFRD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRFRD.Click
         gDriveMode = "RFRD  "
         gText2 = ""
         Send2()
-        RCPDFMTGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+        If RCPDFMTGrid.RowCount > 0 Then RCPDFMTGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
     End Sub
     Private Sub CmdRRI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRRI.Click
         ' Record reads need the format rows first. Clearing the format table empties Rows, so this
@@ -287,7 +285,7 @@ Partial Public Class V2BELLARENTest2
             ' A non-numeric entry throws before the first row is sent.
             System.Threading.Thread.sleep((Int(Waitms.Text) + 1))
         Next
-        RCPIGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+        If RCPIGrid.RowCount > 0 Then RCPIGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
         ' ckno stays 0 only when no row was selected, because every loop pass increments it.
         If ckno = 0 Then
             SendText.Text = "WRI:送信行が選択されていない。"
@@ -352,7 +350,7 @@ Partial Public Class V2BELLARENTest2
 
             System.Threading.Thread.sleep((Int(Waitms.Text) + 1))
         Next
-        RCPDGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+        If RCPDGrid.RowCount > 0 Then RCPDGrid.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
         If ckno = 0 Then
             SendText.Text = "WRD:送信行が選択されていない。"
         End If
@@ -493,7 +491,7 @@ Partial Public Class V2BELLARENTest2
 
     Private Sub BtnMod4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMod4.Click
         ' The submenu form is modal and owned by this form, so this form waits until it closes.
-        Dim V2BELLARENTest4 As New V2BELLARENTest4(ComNo, IPAddBox.Text, Port1, "3")
+        Dim V2BELLARENTest4 As New V2JEHCTest4(ComNo, IPAddBox.Text, Port1, "3")
         V2BELLARENTest4.Owner = Me
         V2BELLARENTest4.ShowDialog()
 

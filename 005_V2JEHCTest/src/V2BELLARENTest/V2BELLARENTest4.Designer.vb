@@ -1,6 +1,6 @@
-Namespace V2BELLARENTest
+Namespace V2JEHCTest
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class V2BELLARENTest4
+Partial Class V2JEHCTest4
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。

@@ -2,8 +2,8 @@ Imports System.Math
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
-Namespace V2BELLARENTest
-Public Class V2BELLARENTest4
+Namespace V2JEHCTest
+Public Class V2JEHCTest4
     Dim ComNo As String
     Dim IpAddr As IPAddress
     Dim intPortNo As Int32
@@ -123,9 +123,9 @@ Public Class V2BELLARENTest4
         '接続チェック---------------------------------------------------------
         Dim objTcpClient As TcpClient
 
-        ' Port 0 reuses the client held by V2BELLARENTest1, so no Connect is made for it below.
+        ' Port 0 reuses the client held by V2JEHCTest1, so no Connect is made for it below.
         If intPortNo = 0 Then
-            objTcpClient = V2BELLARENTest1.objTcpClient  ' 通常の方法で取得。
+            objTcpClient = V2JEHCTest1.objTcpClient  ' 通常の方法で取得。
         Else
             objTcpClient = New TcpClient()  ' IPアドレスとポート番号でのテスト
         End If

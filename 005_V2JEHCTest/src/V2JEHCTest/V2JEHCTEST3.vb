@@ -308,26 +308,30 @@ Public Class V2JEHCTest3
         Dim sizeY As Integer = Me.Height
         Dim stepX As Integer
         Dim stepY As Integer
-        If sizeX < 1022 Then
+        ' The sizes below are those of the 6x12 design font; fx and fy scale them to the form's
+        ' font, as AutoScaleMode Font scaled the controls.
+        Dim fx As Single = Me.CurrentAutoScaleDimensions.Width / 6
+        Dim fy As Single = Me.CurrentAutoScaleDimensions.Height / 12
+        If sizeX < 1022 * fx Then
             stepX = 0
         Else
             ' Controls grow by the width past 1022. For example, a width of 1122 gives stepX 100
             ' and grids 1009 wide.
-            stepX = sizeX - 1022
+            stepX = sizeX - 1022 * fx
         End If
-        If sizeY < 560 Then
+        If sizeY < 560 * fy Then
             stepY = 0
         Else
-            stepY = sizeY - 690
+            stepY = sizeY - 690 * fy
         End If
 
-        Panel1.Location = New System.Drawing.Point(-3, 206 + stepY)
-        RecvText.Height = 140 + stepY
-        SendText.Width = 909 + stepX
-        RecvText.Width = 909 + stepX
-        Panel1.Width = 1011 + stepX
-        RCFMTGrid.Width = 909 + stepX
-        RCGrid.Width = 909 + stepX
+        Panel1.Location = New System.Drawing.Point(-3 * fx, 206 * fy + stepY)
+        RecvText.Height = 140 * fy + stepY
+        SendText.Width = 909 * fx + stepX
+        RecvText.Width = 909 * fx + stepX
+        Panel1.Width = 1011 * fx + stepX
+        RCFMTGrid.Width = 909 * fx + stepX
+        RCGrid.Width = 909 * fx + stepX
 
     End Sub
     '---------------------------------------------------------------------------
@@ -819,6 +823,13 @@ Public Class V2JEHCTest3
                 PCPass.Text = "C:\"
             End If
         End If
+        ' Where the grid font's line is taller than the designer's rows (Mono substitutes a taller
+        ' font for MS UI Gothic), a cell whose text does not fit is painted empty; rows and headers
+        ' are made a line of text plus the cell borders high.
+        For Each grid As DataGridView In New DataGridView() {RCFMTGrid, RCGrid}
+            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
+            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
+        Next
 
     End Sub
 

@@ -24,18 +24,6 @@ Partial Public Class V2JEHCTest1
     ''' This path ends in a backslash, so a file name can be added straight onto it.
     ''' </summary>
     Dim PCpass As String = "C:\FTPPIC\"
-    Private Delegate Sub SetSendTextBoxDelegate(ByVal Walue As String) '送信テキストボックス更新用デリゲート
-    Private Delegate Sub SetRecvTextBoxDelegate(ByVal Walue As String) '受信テキストボックス更新用デリゲート
-    Private Delegate Sub SetMachineTextBoxDelegate(ByVal Walue As Integer) '受信テキストボックス更新用デリゲート
-    Private Delegate Sub SetLogTextBoxDelegate(ByVal Walue As String) 'ログテキストボックス更新用デリゲート
-    Private Delegate Sub SetRecvTimeTextBoxDelegate(ByVal Walue As String) '受信時間テキストボックス更新用デリゲート
-    Private Delegate Sub SetPortTextBoxDelegate(ByVal Walue1 As Integer, ByVal Walue2 As Integer) '機器番号テキストボックス更新用デリゲート
-    Private Delegate Sub RFDDelegate(ByVal Walue As Integer)
-    Private Delegate Sub RASDelegate(ByVal Walue As Integer)
-    Private Delegate Sub LogDelegate(ByVal Walue As Integer)
-    Private Delegate Sub SetWSTextDelegate(ByVal Walue As String) '送信テキストボックス更新用デリゲート
-    Private Delegate Sub SetWKTextDelegate(ByVal Walue As String) '受信テキストボックス更新用デリゲート
-    Private Delegate Sub SetWK2TextDelegate(ByVal Walue As String) '受信テキストボックス更新用デリゲート
     ''' <summary>
     ''' Each instance binds a delegate type to its handler once. Code on another thread can then
     ''' pass it to the form without building a new delegate every time.
@@ -54,8 +42,8 @@ Partial Public Class V2JEHCTest1
     Private addSendLogTextboxDelegate As New SetLogTextBoxDelegate(AddressOf AddSendLogTextBox)
     Private RFDRecvDelegate As New RFDDelegate(AddressOf RFDRecv)
     ''' <summary>
-    ''' RERecv and RFSRecv take one Integer, the same as RFDRecv, so they share the RFDDelegate
-    ''' type.
+    ''' RERecv and RFSRecv take a byte buffer and its length, the same as RFDRecv, so they share
+    ''' the RFDDelegate type.
     ''' </summary>
     Private RERecvDelegate As New RFDDelegate(AddressOf RERecv)
     Private RFSRecvDelegate As New RFDDelegate(AddressOf RFSRecv)

@@ -729,7 +729,7 @@ Namespace V2JEHCTest
         ''' Splits a buffer of 92-byte records into SettingDataTable rows. Each record is a 10-byte
         ''' header followed by fields whose widths come from SettingTableLength.
         ''' </summary>
-        Private Sub ReceiveSettingData(ByVal bytTempBuffer() As Byte, ByVal intDataLength As Integer)
+        Private Sub RFSRecv(ByVal bytTempBuffer() As Byte, ByVal intDataLength As Integer)
             Dim bytIntCount As Integer = 10
             Dim i As Integer = 0
             Dim j As Integer = 0

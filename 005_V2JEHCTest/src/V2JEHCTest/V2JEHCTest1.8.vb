@@ -418,33 +418,38 @@ Partial Public Class V2JEHCTest1
 
         Wid = Me.Width
         Hight = Me.Height
+        ' The sizes below are the designer's; fx and fy scale them as autoscaling scaled the
+        ' controls for the running font. GroupBox1, which this handler never resizes, was designed
+        ' 630 by 159.
+        Dim fx As Single = GroupBox1.Width / 630
+        Dim fy As Single = GroupBox1.Height / 159
 
         ' Adj is the width beyond the 1023 base. A width of 1200 gives Adj 177 and grids 664 wide.
-        If Wid < 1023 Then
+        If Wid < 1023 * fx Then
             Adj = 0
         Else
-            Adj = Wid - 1023
+            Adj = Wid - 1023 * fx
         End If
 
         ' Heights from 600 to 751 give a negative Adj2, which shrinks the lower area. A height of
         ' 800 gives Adj2 48, GroupBox3 at y 485 and MonitorGrid 168 high.
-        If Hight < 600 Then
+        If Hight < 600 * fy Then
             Adj2 = 0
         Else
-            Adj2 = Hight - 752
+            Adj2 = Hight - 752 * fy
         End If
 
-        GroupBox3.Location = New System.Drawing.Point(0, 437 + Adj2)
-        MonitorGrid.Height = 120 + Adj2
-        RecvLogText.Height = 158 + Adj2
+        GroupBox3.Location = New System.Drawing.Point(0, 437 * fy + Adj2)
+        MonitorGrid.Height = 120 * fy + Adj2
+        RecvLogText.Height = 158 * fy + Adj2
 
-        GroupBox3.Width = 1011 + Adj
-        WK2TEXT.Width = 487 + Adj
-        WSTEXT.Width = 487 + Adj
-        SMonitorGrid.Width = 487 + Adj
-        MonitorGrid.Width = 487 + Adj
-        SettingGrid.Width = 487 + Adj
-        SetAreaGrid.Width = 487 + Adj
+        GroupBox3.Width = 1011 * fx + Adj
+        WK2TEXT.Width = 487 * fx + Adj
+        WSTEXT.Width = 487 * fx + Adj
+        SMonitorGrid.Width = 487 * fx + Adj
+        MonitorGrid.Width = 487 * fx + Adj
+        SettingGrid.Width = 487 * fx + Adj
+        SetAreaGrid.Width = 487 * fx + Adj
 
     End Sub
 

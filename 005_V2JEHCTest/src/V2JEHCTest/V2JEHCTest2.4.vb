@@ -29,6 +29,19 @@ Partial Public Class V2JEHCTest2
 
 #Region "*** ClearButton BloackSet ****"
 
+    Private Sub RFRIClearEnable()
+        Me.RCPIFMTClearButton.Enabled = True
+    End Sub
+    Private Sub RFRDClearEnable()
+        Me.RCPDFMTClearButton.Enabled = True
+    End Sub
+    Private Sub RRIClearEnable()
+        Me.RCPIClearButton.Enabled = True
+    End Sub
+    Private Sub RRDClearEnable()
+        Me.RCPDClearButton.Enabled = True
+    End Sub
+
     Private Sub RFRDClearDisable()
         Me.RCPIFMTClearButton.Enabled = False
     End Sub

@@ -108,96 +108,35 @@ Partial Public Class V2JEHCTest2
     Dim RecvMachineType As String
     Dim RecvMachineName As String
     Dim RecvMachineNo As String
-    Dim sDriveMode As String    'モード設定用文字列の初期状態を保管
-    Dim gDriveMode As String    'モード設定用文字列を保管するための変数
-    Dim gText2 As String        '受信データ表示用
     Dim TimerSuccess As Integer 'ドライブタイマー設定
-    Dim gflg As Boolean         '受信設定の使用
-    Dim ComNo As String         '"COMxx"という文字列を生成し、保持する
     'Socket通信用変数関連
-    Dim IpAddr As System.Net.IPAddress       'IPAddress型のインスタンス
-    Dim intPortNo As Integer
-    Dim Port1 As String
     Dim ContinueTimer As Integer
     Dim RecvEndFLG As Boolean
-    ''' <summary>
-    ''' These buffers are declared without a size and stay Nothing until an array is assigned to
-    ''' them.
-    ''' </summary>
-    Private bytReceiveBuffer() As Byte
-    Private bytReceiveBuffer1() As Byte
-    Private bytSendBuffer1() As Byte
-    Private bytSendBuffer() As Byte
-    Dim RetryCount As Integer
     'ComCSV グリッド設定用配列
     Dim IColumnStyle() As DataGridViewContentAlignment
     Dim DColumnStyle() As DataGridViewContentAlignment
     'RCPINFGrid 設定用定数と変数
-    Private ReadOnly RCPIFMTTableHeader As String()
-    ''' <summary>
-    ''' The format tables keep their lengths as strings, unlike RCPITableLength and RCPDTableLength,
-    ''' which are Integer. Text taken from these arrays has to be converted before it is used as a
-    ''' number.
-    ''' </summary>
-    Private ReadOnly RCPIFMTTableLength As String()
-    Private RCPIFMTDataSet As DataSet
-    Private RCPIFMTDataTable As DataTable
     Private RCPIFMTDataRow As DataRow
 
     'RCPDATAFMTGrid 設定用定数と変数
-    Private ReadOnly RCPDFMTTableHeader As String()
-    Private ReadOnly RCPDFMTTableLength As String()
-    Private RCPDFMTDataSet As DataSet
-    Private RCPDFMTDataTable As DataTable
     Private RCPDFMTDataRow As DataRow
 
     'RCPINF設定用配列
-    Private RCPITableHeader() As String        'データテーブルヘッダー (C++のフィールド名)
-    Private RCPITableLength() As Integer       'データテーブル 桁数
-    Private RCPIDataSet As DataSet
-    Private RCPIDataTable As DataTable
     Private RCPIDataRow As DataRow
-    ''' <summary>
-    ''' This is a two-dimensional array, so each row and column index must stay within the bounds it
-    ''' was created with.
-    ''' </summary>
-    Private RCPIData(,) As String
-    Private RCPITableATR() As String            'ATR設定データバイナリ保持用
-    Private RCPITableSSU() As Integer
 
-    Private RCPDTableHeader() As String        'データテーブルヘッダー (C++のフィールド名)
-    Private RCPDTableLength() As Integer       'データテーブル 桁数
-    Private RCPDDataSet As DataSet
-    Private RCPDDataTable As DataTable
     Private RCPDDataRow As DataRow
-    Private RCPDData(,) As String
-    Private RCPDTableATR() As String           'ATRデータバイナリ保持用
-    Private RCPDTableSSU() As Integer           'step size of the attribute driven.
     ''********************************************************************************************************
     '相手機器の情報設定用
     'Cd,No,MaterialCode,Machine1,Machine2,
     '出力 変数配列     RecvCd[6],RecvMaterialCode[18]","RecvNo[2],RecvData[6],,Machinetype[1],Machine[8],MachineNo[4]
     '************************** Form1 から移動
-    Private Shared _V2JEHCTest2Instance As Form
     'Delegate 用変数　Receive→フォーム
-    Dim SendTextboxDelegate As SetSendTextBoxDelegate
-    ''' <summary>
-    ''' These delegate fields start as Nothing and must be assigned before they are invoked.
-    ''' </summary>
-    Dim RecvTextboxDelegate As SetRecvTextBoxDelegate        'この型の変数（インスタンス）を宣言
-    Dim addRecvTextboxDelegate As SetRecvTextBoxDelegate    '受信テキストボックス
-    Dim addSendTextboxDelegate As SetRecvTextBoxDelegate    '送信テキストボックス(受信データ表示)
-    Dim RecvTimeTextboxDelegate As SetRecvTimeTextBoxDelegate
 
     'Delegate 用変数　Receive→フォーム
     '*****************************************
-    Dim RFRIRecvDelegate As RFRIDelegate
 
-    Dim RFRDRecvDelegate As RFRDDelegate
 
-    Dim RRIRecvDelegate As RRIDelegate
 
-    Dim RRDRecvDelegate As RRDDelegate
 
 End Class
 End Namespace
