@@ -188,8 +188,8 @@ Public Class V2JEHCTest3
         If PC_OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim SelectedDir As String = System.IO.Path.GetDirectoryName(PC_OpenFileDialog1.FileName)
             ' File paths are built by adding the file name straight onto PCPass, so it must end
-            ' with a backslash.
-            If SelectedDir IsNot Nothing AndAlso Not SelectedDir.EndsWith("\") Then SelectedDir &= "\"
+            ' with the directory separator (a backslash on Windows).
+            If SelectedDir IsNot Nothing AndAlso Not SelectedDir.EndsWith(System.IO.Path.DirectorySeparatorChar) Then SelectedDir &= System.IO.Path.DirectorySeparatorChar
             PCPass.Text = SelectedDir
         End If
     End Sub
