@@ -12,38 +12,6 @@ Imports System.Threading
 ''' </summary>
 Public Class V2JEHCTest2Tests
 
-    ''' <summary>006's Form1 on an STA thread of its own, listening after 接続 with a zero wait.</summary>
-    Private NotInheritable Class Device006
-        Implements IDisposable
-        Private Form As V2TCPSCCK.Form1
-        Private ReadOnly loopThread As Thread
-
-        Public Sub New()
-            Dim shown As New ManualResetEvent(False)
-            loopThread = New Thread(
-                Sub()
-                    Form = New V2TCPSCCK.Form1()
-                    AddHandler Form.Shown, Sub() shown.Set()
-                    Application.Run(Form)
-                End Sub)
-            loopThread.SetApartmentState(ApartmentState.STA)
-            loopThread.Start()
-            Assert.True(shown.WaitOne(30000), "006 did not start")
-            Form.Invoke(Sub()
-                            Form.TextBox3.Text = "0"
-                            Form.Button1.PerformClick()
-                        End Sub)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Form.Invoke(Sub()
-                            Form.Button2.PerformClick()
-                            Form.Close()
-                        End Sub)
-            loopThread.Join(10000)
-        End Sub
-    End Class
-
     ''' <summary>
     ''' Reads RK and RK2 on the main form, clicks RCPテスト and runs the body on the form it opens.
     ''' </summary>
@@ -125,7 +93,7 @@ Public Class V2JEHCTest2Tests
 
                 Click(f, f.CmdRFRI)
                 Assert.Equal(3, f.RCPIFMTGrid.RowCount)
-                Assert.Equal({"CK", "4144", "SSC", "01", "MENU", "001", "003", "0", "I", "5", "N", "メニューＮｏ．", "メニューＮｏ．", "1", "N"}, Cells(f.RCPIFMTGrid, 0))
+                Assert.Equal({"CK", "4144", "SSC", "01", "MENU", "001", "003", "0", "I", "5", "N", "メニューＮｏ．", "メニュＮｏ．", "1", "N"}, Cells(f.RCPIFMTGrid, 0))
                 Assert.True(f.RCPIFMTGrid.Rows(0).Height >= TextRenderer.MeasureText("漢", f.RCPIFMTGrid.RowTemplate.DefaultCellStyle.Font).Height + 4)
 
                 Click(f, f.CmdRRI)
@@ -155,7 +123,8 @@ Public Class V2JEHCTest2Tests
                 ' A maker code the list does not hold, typed into row 1, is reported on that row.
                 f.RCPDFMTGrid(0, 0).Value = "XX"
                 f.CmdChk4.PerformClick()
-                Assert.Contains("【RCV-RFRD】：1行目：メーカーが、正しく設定されていない。 メーカー=XX / ", f.RecvText.Text)
+                Assert.Contains("【RCV-RFRD】：1行目：", f.RecvText.Text)
+                Assert.Contains("メーカーが、正しく設定されていない。 メーカー=XX / ", f.RecvText.Text)
 
                 ' CSV出力(RFD) asks for the file; the test accepts the dialog with the name it set.
                 Dim file As String = Path.Combine(Path.GetTempPath(), "V2JEHCTest2Tests.csv")

@@ -13,38 +13,6 @@ Imports System.Threading
 ''' </summary>
 Public Class V2JEHCTest3Tests
 
-    ''' <summary>006's Form1 on an STA thread of its own, listening after 接続 with a zero wait.</summary>
-    Private NotInheritable Class Device006
-        Implements IDisposable
-        Private Form As V2TCPSCCK.Form1
-        Private ReadOnly loopThread As Thread
-
-        Public Sub New()
-            Dim shown As New ManualResetEvent(False)
-            loopThread = New Thread(
-                Sub()
-                    Form = New V2TCPSCCK.Form1()
-                    AddHandler Form.Shown, Sub() shown.Set()
-                    Application.Run(Form)
-                End Sub)
-            loopThread.SetApartmentState(ApartmentState.STA)
-            loopThread.Start()
-            Assert.True(shown.WaitOne(30000), "006 did not start")
-            Form.Invoke(Sub()
-                            Form.TextBox3.Text = "0"
-                            Form.Button1.PerformClick()
-                        End Sub)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Form.Invoke(Sub()
-                            Form.Button2.PerformClick()
-                            Form.Close()
-                        End Sub)
-            loopThread.Join(10000)
-        End Sub
-    End Class
-
     ''' <summary>Pumps messages until the check holds (and 300 ms more, for the queued updates).</summary>
     Private Shared Sub PumpUntil(ByVal check As Func(Of Boolean))
         Dim deadline As DateTime = DateTime.Now.AddSeconds(30)

@@ -11,42 +11,14 @@ Imports System.Threading
 ''' </summary>
 Public Class V2JEHCTestTests
 
-    ''' <summary>006's Form1 on an STA thread of its own, listening after 接続 with a zero wait.</summary>
-    Private NotInheritable Class Device006
-        Implements IDisposable
-        Private Form As V2TCPSCCK.Form1
-        Private ReadOnly loopThread As Thread
-
-        Public Sub New()
-            Dim shown As New ManualResetEvent(False)
-            loopThread = New Thread(
-                Sub()
-                    Form = New V2TCPSCCK.Form1()
-                    AddHandler Form.Shown, Sub() shown.Set()
-                    Application.Run(Form)
-                End Sub)
-            loopThread.SetApartmentState(ApartmentState.STA)
-            loopThread.Start()
-            Assert.True(shown.WaitOne(30000), "006 did not start")
-            Form.Invoke(Sub()
-                            Form.TextBox3.Text = "0"
-                            Form.Button1.PerformClick()
-                        End Sub)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Form.Invoke(Sub()
-                            Form.Button2.PerformClick()
-                            Form.Close()
-                        End Sub)
-            loopThread.Join(10000)
-        End Sub
-    End Class
-
-    ''' <summary>Shows 005's main form with the device's address typed into the IP boxes.</summary>
+    ''' <summary>
+    ''' Shows 005's main form with the device's address typed into the IP boxes and a Timeout that
+    ''' outlasts 006's pauses on a busy machine (006 fails if the client leaves mid-reply).
+    ''' </summary>
     Private Shared Function Start005() As Global.V2JEHCTest.V2JEHCTest1
         Dim f As New Global.V2JEHCTest.V2JEHCTest1()
         f.Show()
+        f.TimeoutText.Text = "3000"
         f.IPBox1.Text = "127"
         f.IPBox2.Text = "0"
         f.IPBox3.Text = "0"

@@ -12,35 +12,6 @@ Imports System.Threading
 ''' </summary>
 Public Class V2TCPClientSTests
 
-    ''' <summary>
-    ''' 006 in an application domain of its own: there its forms keep their own X connection, so
-    ''' its message loop cannot take the X events 007's log box waits for while 007 scrolls it.
-    ''' </summary>
-    Private NotInheritable Class Device006
-        Implements IDisposable
-        Private ReadOnly domain As AppDomain = AppDomain.CreateDomain("006", Nothing, AppDomain.CurrentDomain.SetupInformation)
-        Private ReadOnly runner As Runner006 = CType(domain.CreateInstanceAndUnwrap(GetType(Runner006).Assembly.FullName, GetType(Runner006).FullName), Runner006)
-
-        Public Sub New()
-            runner.Start()
-        End Sub
-
-        ''' <summary>The text of one of 006's controls.</summary>
-        Public Function Text(ByVal name As String) As String
-            Return runner.Text(name)
-        End Function
-
-        ''' <summary>The name of the back colour of one of 006's controls.</summary>
-        Public Function BackColor(ByVal name As String) As String
-            Return runner.BackColor(name)
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            runner.Stop()
-            AppDomain.Unload(domain)
-        End Sub
-    End Class
-
     ''' <summary>Shows 007 and types the device's address into its IPaddress box.</summary>
     Private Shared Function Start007() As V2TCPClientS.Form1
         Dim f As New V2TCPClientS.Form1()
@@ -292,41 +263,4 @@ Public Class V2TCPClientSTests
         End Try
     End Sub
 
-    ''' <summary>Runs 006's Form1 with its own message loop on an STA thread, listening after 接続.</summary>
-    Public Class Runner006
-        Inherits MarshalByRefObject
-        Private form As V2TCPSCCK.Form1
-        Private loopThread As Thread
-
-        Public Sub Start()
-            Dim shown As New ManualResetEvent(False)
-            loopThread = New Thread(
-                Sub()
-                    form = New V2TCPSCCK.Form1()
-                    AddHandler form.Shown, Sub() shown.Set()
-                    Application.Run(form)
-                End Sub)
-            loopThread.SetApartmentState(ApartmentState.STA)
-            loopThread.Start()
-            If Not shown.WaitOne(30000) Then Throw New TimeoutException("006 did not start")
-            form.Invoke(New Action(Sub() form.Button1.PerformClick()))
-        End Sub
-
-        Public Function Text(ByVal name As String) As String
-            Return CStr(form.Invoke(New Func(Of String)(Function() form.Controls.Find(name, True)(0).Text)))
-        End Function
-
-        Public Function BackColor(ByVal name As String) As String
-            Return CStr(form.Invoke(New Func(Of String)(Function() form.Controls.Find(name, True)(0).BackColor.Name)))
-        End Function
-
-        Public Sub [Stop]()
-            form.Invoke(New Action(
-                Sub()
-                    form.Button2.PerformClick()
-                    form.Close()
-                End Sub))
-            loopThread.Join(10000)
-        End Sub
-    End Class
 End Class

@@ -144,10 +144,9 @@ Partial Public Class V2JEHCTest1
             MonDataTable.Rows.Add(MonDataRow)
             '●dr(3) には0 ～n の順列が入っている。
 
-            If MonitorGrid.InvokeRequired Then
-                ' The grid refresh is only posted when this is called off the UI thread.
-                Me.BeginInvoke(New MethodInvoker(AddressOf MonitorGridControl))
-            End If
+            ' SendReceive runs this on the UI thread (the table is bound to the grid); the grid
+            ' refresh is posted to follow it.
+            Me.BeginInvoke(New MethodInvoker(AddressOf MonitorGridControl))
 
         End If
 
@@ -257,9 +256,7 @@ Partial Public Class V2JEHCTest1
         End If
 
         ' Unlike UpdateMonitor, this runs even when SettingDataTable is empty.
-        If SMonitorGrid.InvokeRequired Then
-            Me.BeginInvoke(New MethodInvoker(AddressOf sMonitorGridControl))
-        End If
+        Me.BeginInvoke(New MethodInvoker(AddressOf sMonitorGridControl))
 
     End Sub
 

@@ -358,7 +358,9 @@ Namespace V2JEHCTest
                                             ' 結合
                                             RecvdataSet = RecvdataSet + System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
 
-                                            UpdateMonitor(RecvdataSet)
+                                            ' MonDataTable is bound to MonitorGrid, so the row is added
+                                            ' on the form's thread: the grid is not thread-safe.
+                                            Me.Invoke(New Action(Of String)(AddressOf UpdateMonitor), RecvdataSet)
 
                                             ' 内容更新
                                             BeginInvoke(RecvTextboxDelegate, "機器から【" & RecvSet(RecvdataSet) & " 】を受信しました。データ長：" & intDataLength.ToString)
@@ -456,7 +458,7 @@ Namespace V2JEHCTest
                                             RecvdataSet = RecvdataSet + System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
 
                                             ' 内容更新
-                                            Sett(RecvdataSet)
+                                            Me.Invoke(New Action(Of String)(AddressOf Sett), RecvdataSet)
 
                                             BeginInvoke(RecvTextboxDelegate, "機器から【" & RecvSet(RecvdataSet) & " 】を受信しました。データ長：" & intDataLength.ToString)
 
