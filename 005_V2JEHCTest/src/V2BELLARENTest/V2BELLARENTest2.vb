@@ -128,12 +128,7 @@ Partial Public Class V2JEHCTest2
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        ' As on the main form: where Mono's stand-in font is taller than the designer's rows, a cell
-        ' whose text does not fit is painted empty, so rows and headers are made a text line high.
-        For Each grid As DataGridView In New DataGridView() {RCPIFMTGrid, RCPDFMTGrid, RCPIGrid, RCPDGrid}
-            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
-            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
-        Next
+        FitGridRows(RCPIFMTGrid, RCPDFMTGrid, RCPIGrid, RCPDGrid)
         KNO.Text = Pkno
         ComNo = Pkno
         IPAddBox.Text = Pipadd

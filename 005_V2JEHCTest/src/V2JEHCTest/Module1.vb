@@ -1,5 +1,16 @@
 Namespace V2JEHCTest
 Module Module1
+    ''' <summary>
+    ''' Where a grid font's line is taller than the designer's rows (Mono substitutes a taller font
+    ''' for MS UI Gothic), a cell whose text does not fit is painted empty; rows and headers are made
+    ''' a line of text plus the cell borders high.
+    ''' </summary>
+    Public Sub FitGridRows(ByVal ParamArray grids() As DataGridView)
+        For Each grid As DataGridView In grids
+            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
+            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
+        Next
+    End Sub
     Public Function KColorSelect(ByVal s As String) As String
         ' Only the first two characters are compared. Any unlisted code falls back to Black.
         Dim selectText As String = Left(s, 2)

@@ -823,13 +823,7 @@ Public Class V2JEHCTest3
                 PCPass.Text = "C:\"
             End If
         End If
-        ' Where the grid font's line is taller than the designer's rows (Mono substitutes a taller
-        ' font for MS UI Gothic), a cell whose text does not fit is painted empty; rows and headers
-        ' are made a line of text plus the cell borders high.
-        For Each grid As DataGridView In New DataGridView() {RCFMTGrid, RCGrid}
-            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
-            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
-        Next
+        FitGridRows(RCFMTGrid, RCGrid)
 
     End Sub
 

@@ -40,13 +40,7 @@ Partial Public Class V2JEHCTest1
         ErrorGrid.DataSource = ErrorDataTable
         SettingGrid.DataSource = SettingDataTable
         SetAreaGrid.DataSource = SetAreaDataTable
-        ' Where the grid font's line is taller than the designer's rows (Mono substitutes a taller
-        ' font for MS UI Gothic), a cell whose text does not fit is painted empty; rows and headers
-        ' are made a line of text plus the cell borders high.
-        For Each grid As DataGridView In New DataGridView() {FormatGrid, ErrorGrid, SettingGrid, SetAreaGrid, MonitorGrid, SMonitorGrid}
-            grid.RowTemplate.Height = Math.Max(grid.RowTemplate.Height, TextRenderer.MeasureText("漢", grid.RowTemplate.DefaultCellStyle.Font).Height + 4)
-            grid.ColumnHeadersHeight = Math.Max(grid.ColumnHeadersHeight, TextRenderer.MeasureText("漢", grid.ColumnHeadersDefaultCellStyle.Font).Height + 4)
-        Next
+        FitGridRows(FormatGrid, ErrorGrid, SettingGrid, SetAreaGrid, MonitorGrid, SMonitorGrid)
         ' Autoscaling runs before Load and scales whatever the Resize handler set while it ran, so
         ' the layout is made again at the final scale.
         V2JEHCTest1_Resize(Me, EventArgs.Empty)
