@@ -83,7 +83,7 @@ Public Class V2JEHCTest2Tests
     End Function
 
     <Fact>
-    Public Sub RFRIThenRRI_FillTheIndexGridsAndAWriteShowsTheDevicesAnswer()
+    Public Sub RFRIThenRRI_FillTheIndexGridsAndAWriteShowsEachRowsAnswer()
         WithRCPForm(
             Sub(f)
                 Assert.Equal("33335", f.Port2.Text)
@@ -102,14 +102,42 @@ Public Class V2JEHCTest2Tests
                 Assert.Equal({"1", "F", "50", "Y", "Y", "1", "50", "ローストビーフ（焼成）", "S", "N"}, Cells(f.RCPIGrid, 0))
                 Assert.True(f.RCPIClearButton.Enabled)
 
-                ' WRI書(A) sends the selected row back; the device answers it with AWRI.
+                ' WRI書(A) sends each selected row back; the device answers each with ARI, and the
+                ' receive box keeps every row's exchange.
                 f.RCPIGrid.ClearSelection()
                 f.RCPIGrid.Rows(0).Selected = True
+                f.RCPIGrid.Rows(1).Selected = True
                 f.CmdWRI.PerformClick()
-                Pump(Function() Not f.RecvText.Text.Contains("【Rcv】"))
-                Assert.StartsWith("WRI   000100001S00050YY", f.SendText.Text)
+                Pump(Function() f.RecvText.Text.Split({"【Rcv】"}, StringSplitOptions.None).Length < 3)
+                Assert.Contains("Snd:WRI   000100001S00050YY", f.RecvText.Text)
                 Assert.Contains("【Rcv】:ARI   000100001F00050YY", f.RecvText.Text)
+                Assert.Contains("【Rcv】:ARI   000100002F00000YY", f.RecvText.Text)
                 Assert.Equal("A", f.RCPIGrid.Rows(0).HeaderCell.Value)
+            End Sub)
+    End Sub
+
+    ''' <summary>Whether the control lies wholly within its form's client area.</summary>
+    Private Shared Function Inside(ByVal c As Control) As Boolean
+        Dim form As Form = c.FindForm()
+        Return form.ClientRectangle.Contains(form.RectangleToClient(c.RectangleToScreen(c.ClientRectangle)))
+    End Function
+
+    <Fact>
+    Public Sub ShownForms_KeepTheirLogBoxesAndHelpButtonsInside()
+        WithRCPForm(
+            Sub(f)
+                Assert.True(Inside(f.CmdHelp2) AndAlso Inside(f.CmdHelp4), "Help2 or Help4 lies outside the RCP form")
+                Dim client As New V2TCPClientS.Form1()
+                Dim device As New V2TCPSCCK.Form1()
+                client.Show()
+                device.Show()
+                Try
+                    Assert.True(Inside(client.TextBox2), "007's log box lies outside its form")
+                    Assert.True(Inside(device.TextBox1) AndAlso Inside(device.TextBox2), "006's log boxes lie outside its form")
+                Finally
+                    client.Close()
+                    device.Close()
+                End Try
             End Sub)
     End Sub
 

@@ -1352,6 +1352,9 @@ Public Class Form1
         '固定項目の設定（チェンジする可能性あり）
         '       機器ｶｳﾝﾀNo/メーカーCD/機器分類/機種名/機番（学校仮付与)
         Call KisChg()
+        ' Autoscaling runs before Load and scales what the Resize handler set while it ran, so the
+        ' log boxes are laid out again at the final scale.
+        Form1_Resize(Me, EventArgs.Empty)
 
     End Sub
 
@@ -1431,9 +1434,13 @@ Public Class Form1
 
 Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
-    TextBox2.Height = Me.Height - 276
-    TextBox2.Width = Me.Width - 51
-    TextBox1.Width = Me.Width - 51
+    ' The offsets are the designer's; fx and fy scale them as autoscaling scaled the controls.
+    ' BnReady, which this handler never resizes, was designed 205 wide, and TextBox2 at y 230.
+    Dim fx As Single = BnReady.Width / 205
+    Dim fy As Single = TextBox2.Top / 230
+    TextBox2.Height = Me.Height - 276 * fy
+    TextBox2.Width = Me.Width - 51 * fx
+    TextBox1.Width = Me.Width - 51 * fx
 
 End Sub
 End Class

@@ -64,6 +64,9 @@ Partial Public Class Form1
         ' Change call starts it.
         ThTimer = New System.Threading.Timer(AddressOf ThTimerRcv_Tick)
         ThTimer.Change(-1, -1)
+        ' Autoscaling runs before Load and scales what the Resize handler set while it ran, so the
+        ' log box is laid out again at the final scale.
+        Form1_Resize(Me, EventArgs.Empty)
 
     End Sub
 

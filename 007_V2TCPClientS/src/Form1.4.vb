@@ -348,9 +348,12 @@ Loop1:
 	End Sub
 
 	Private Sub Form1_Resize(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
-		' The log box follows the form size with fixed offsets of 440 and 28 pixels.
-		TextBox2.Height = Me.Height - 440
-		TextBox2.Width = Me.Width - 28
+		' The log box follows the form size with offsets of 440 and 28 design pixels; fx and fy
+		' scale them as autoscaling scaled PictureBox1, which was designed 241 by 218.
+		Dim fx As Single = PictureBox1.Width / 241
+		Dim fy As Single = PictureBox1.Height / 218
+		TextBox2.Height = Me.Height - 440 * fy
+		TextBox2.Width = Me.Width - 28 * fx
 	End Sub
 
 	''' <summary>

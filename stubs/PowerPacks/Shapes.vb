@@ -41,4 +41,13 @@ Public Class ShapeContainer
             s.Draw(e.Graphics)
         Next
     End Sub
+
+    ' When the form is autoscaled, the shapes move and grow by the container's factors.
+    Protected Overrides Sub ScaleCore(ByVal dx As Single, ByVal dy As Single)
+        MyBase.ScaleCore(dx, dy)
+        For Each s As Shape In Shapes
+            s.Location = New Point(CInt(s.Location.X * dx), CInt(s.Location.Y * dy))
+            s.Size = New Size(CInt(s.Size.Width * dx), CInt(s.Size.Height * dy))
+        Next
+    End Sub
 End Class

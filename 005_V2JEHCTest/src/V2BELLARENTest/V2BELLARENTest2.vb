@@ -163,6 +163,9 @@ Partial Public Class V2JEHCTest2
         RCPIDataTable = RCPIDataSet.Tables.Add("RCPI")
         RCPDDataSet = New DataSet("RCPD　レシピ情報・データー・グリド")      'データセットの複数化２．５
         RCPDDataTable = RCPDDataSet.Tables.Add("RCPD")                      'データテーブルを複数に
+        ' Autoscaling ran in InitializeComponent and scaled what the Resize handler set while it
+        ' ran, so the layout is made again at the final scale.
+        V2JEHCTest2_Resize(Me, EventArgs.Empty)
     End Sub
 
     Private Sub CmdRFRI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRFRI.Click

@@ -539,39 +539,43 @@ Partial Public Class V2JEHCTest2
         fHei = Me.Height
 
         '現在のフォーム幅、高さと初期値の差を求める（エラーだったら小さい方をゼロにする）
-        If fLen < 1023 Then
+        ' The numbers below are those of the 6x12 design font; fx and fy scale them to the form's
+        ' font, as AutoScaleMode Font scaled the controls.
+        Dim fx As Single = Me.CurrentAutoScaleDimensions.Width / 6
+        Dim fy As Single = Me.CurrentAutoScaleDimensions.Height / 12
+        If fLen < 1023 * fx Then
             fW = 0
         Else
-            fW = fLen - 1023
+            fW = fLen - 1023 * fx
         End If
-        If fHei < 400 Then
+        If fHei < 400 * fy Then
             fH = 0
         Else
             ' Heights from 400 to 699 give a negative fH, which moves the lower panels up and
             ' shortens the grids.
-            fH = fHei - 700
+            fH = fHei - 700 * fy
         End If
 
         '変更対象レイアウト調整
-        Panel2.Location = New Point(CInt(505 + fW / 2), 210)
-        Panel3.Location = New Point(6, CInt(432 + fH / 2))
-        Panel4.Location = New Point(CInt(505 + fW / 2), CInt(432 + fH / 2))
+        Panel2.Location = New Point(CInt(505 * fx + fW / 2), CInt(210 * fy))
+        Panel3.Location = New Point(CInt(6 * fx), CInt(432 * fy + fH / 2))
+        Panel4.Location = New Point(CInt(505 * fx + fW / 2), CInt(432 * fy + fH / 2))
 
-        RCPDFMTGrid.Location = New Point(CInt(506 + fW / 2), 233)
-        RCPIGrid.Location = New Point(6, CInt(456 + fH / 2))
-        RCPDGrid.Location = New Point(CInt(506 + fW / 2), CInt(456 + fH / 2))
+        RCPDFMTGrid.Location = New Point(CInt(506 * fx + fW / 2), CInt(233 * fy))
+        RCPIGrid.Location = New Point(CInt(6 * fx), CInt(456 * fy + fH / 2))
+        RCPDGrid.Location = New Point(CInt(506 * fx + fW / 2), CInt(456 * fy + fH / 2))
 
         '変更対象サイズ変更
-        RCPIFMTGrid.Height = CInt(194 + fH / 2)
-        RCPDFMTGrid.Height = CInt(194 + fH / 2)
-        RCPIGrid.Height = CInt(197 + fH / 2)
-        RCPDGrid.Height = CInt(197 + fH / 2)
+        RCPIFMTGrid.Height = CInt(194 * fy + fH / 2)
+        RCPDFMTGrid.Height = CInt(194 * fy + fH / 2)
+        RCPIGrid.Height = CInt(197 * fy + fH / 2)
+        RCPDGrid.Height = CInt(197 * fy + fH / 2)
 
-        RecvText.Width = 874 + fW
-        RCPIFMTGrid.Width = CInt(494 + fW / 2)
-        RCPDFMTGrid.Width = CInt(494 + fW / 2)
-        RCPIGrid.Width = CInt(494 + fW / 2)
-        RCPDGrid.Width = CInt(494 + fW / 2)
+        RecvText.Width = 874 * fx + fW
+        RCPIFMTGrid.Width = CInt(494 * fx + fW / 2)
+        RCPDFMTGrid.Width = CInt(494 * fx + fW / 2)
+        RCPIGrid.Width = CInt(494 * fx + fW / 2)
+        RCPDGrid.Width = CInt(494 * fx + fW / 2)
 
     End Sub
 

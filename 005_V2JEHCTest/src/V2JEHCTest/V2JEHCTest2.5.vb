@@ -240,7 +240,8 @@ Partial Public Class V2JEHCTest2
 		Dim nsStream As System.Net.Sockets.NetworkStream
 		RecvEndFLG = False
 		Try
-			Me.BeginInvoke(RecvTextboxDelegate, "接続中です...")
+			' The write loops gather every row's exchange in the box, so only the reads start it anew.
+			If DriveMode <> "WRI   " And DriveMode <> "WRD   " Then Me.BeginInvoke(RecvTextboxDelegate, "接続中です...")
 			sockClient.Connect(IpAddr, intPortNo)
 		Catch e As Exception
 			Me.BeginInvoke(RecvTextboxDelegate, "接続に失敗しました:" + e.ToString)
