@@ -41,6 +41,54 @@ Module Device
         Return reply
     End Function
 
+    ''' <summary>
+    ''' Opens two connections that send nothing, the first closed at once and the second left open,
+    ''' then asks: the device must give both up and answer the request.
+    ''' </summary>
+    Function AskAfterSilentClients(ByVal request As String, Optional ByVal port As Integer = 33334) As String
+        Using Watchdog(30, "a device with a silent client")
+            Call New System.Net.Sockets.TcpClient("127.0.0.1", port).Close()
+            Using silent As New System.Net.Sockets.TcpClient("127.0.0.1", port)
+                Return Ask(request, port)
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Ends the whole run when the caller has not finished in time: a hang would never end.</summary>
+    Function Watchdog(ByVal seconds As Integer, ByVal what As String) As IDisposable
+        Return New System.Threading.Timer(Sub(state) Environment.FailFast(what & " hung"), Nothing, seconds * 1000, Timeout.Infinite)
+    End Function
+
+    ''' <summary>
+    ''' A device on port 33334 that reads one request and writes the pieces 300 ms apart, then stays
+    ''' silent with the connection open. Stop the listener when done.
+    ''' </summary>
+    Function Scripted(ByVal ParamArray pieces As String()) As TcpListener
+        Dim listener As New TcpListener(Net.IPAddress.Loopback, 33334)
+        listener.Start()
+        Dim worker As New Thread(
+            Sub()
+                Try
+                    Using client As System.Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                        Dim stream As NetworkStream = client.GetStream()
+                        Dim request(4095) As Byte
+                        stream.Read(request, 0, request.Length)
+                        For Each piece As String In pieces
+                            Thread.Sleep(300)
+                            Dim bytes As Byte() = SJIS.GetBytes(piece)
+                            stream.Write(bytes, 0, bytes.Length)
+                        Next
+                        Thread.Sleep(10000)
+                    End Using
+                Catch ex As Exception
+                    ' The test stopped the listener, or the client left.
+                End Try
+            End Sub)
+        worker.IsBackground = True
+        worker.Start()
+        Return listener
+    End Function
+
     ''' <summary>Splits a reply into its rows, each starting with the given reply code.</summary>
     Function Rows(ByVal reply As String, ByVal head As String) As String()
         Return reply.Split(New String() {head}, StringSplitOptions.RemoveEmptyEntries)

@@ -13,15 +13,16 @@ Imports System.Threading
 Public Class V2JEHCTest2Tests
 
     ''' <summary>
-    ''' Reads RK and RK2 on the main form, clicks RCPテスト and runs the body on the form it opens.
+    ''' Reads RK and RK2 (and RAS if asked) on the main form, clicks RCPテスト and runs the body on
+    ''' the form it opens.
     ''' </summary>
-    Private Shared Sub WithRCPForm(ByVal body As Action(Of Global.V2JEHCTest.V2JEHCTest2))
+    Private Shared Sub WithRCPForm(ByVal body As Action(Of Global.V2JEHCTest.V2JEHCTest2), Optional ByVal withRAS As Boolean = False)
         Using sim As New Device006()
             Dim main As New Global.V2JEHCTest.V2JEHCTest1()
             main.Show()
             main.IPBox1.Text = "127" : main.IPBox2.Text = "0" : main.IPBox3.Text = "0" : main.IPBox4.Text = "1"
             Try
-                For Each b As Button In {main.CmdRK, main.CmdRK2}
+                For Each b As Button In If(withRAS, {main.CmdRK, main.CmdRK2, main.CmdRAS}, {main.CmdRK, main.CmdRK2})
                     b.PerformClick()
                     Pump(Function() Not main.CmdRK.Enabled)
                 Next
@@ -113,7 +114,108 @@ Public Class V2JEHCTest2Tests
                 Assert.Contains("【Rcv】:ARI   000100001F00050YY", f.RecvText.Text)
                 Assert.Contains("【Rcv】:ARI   000100002F00000YY", f.RecvText.Text)
                 Assert.Equal("A", f.RCPIGrid.Rows(0).HeaderCell.Value)
+
+                ' With the format cleared, the write is refused as the read is.
+                f.RCPIFMTClearButton.PerformClick()
+                f.CmdWRI.PerformClick()
+                Assert.Equal("【ERR】RCP Index Format を読み込んでから実行してください！", f.SendText.Text)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCPChecks_ReportBlankSubsAndSubNumbersWithoutTheirRows()
+        WithRCPForm(
+            Sub(f)
+                For Each read As Button In {f.CmdRFRI, f.CmdRFRD, f.CmdRRI, f.CmdRRD}
+                    Click(f, read)
+                Next
+
+                ' A blank sub in either format is reported, and the check goes on.
+                f.RCPIFMTGrid(3, 1).Value = ""
+                f.CmdChk3.PerformClick()
+                Assert.Contains("【RCV-RFRI】：2行目：サブが、設定されていない。", f.RecvText.Text)
+                f.RCPDFMTGrid(3, 1).Value = ""
+                f.CmdChk4.PerformClick()
+                Assert.Contains("【RCV-RFRD】：2行目：", f.RecvText.Text)
+                Assert.Contains("サブが、設定されていない。", f.RecvText.Text.Split({"【RCV-RFRD】"}, StringSplitOptions.None)(1))
+
+                ' A registered index row needs its data row.
+                f.RCPIGrid(3, 6).Value = "Y"
+                f.CmdChk5.PerformClick()
+                Assert.Contains("サブNo.（7）が、RCPデーターに存在しない。", f.RecvText.Text)
+
+                ' A data row whose sub No. has no index row is reported, not read.
+                f.RCPDGrid(0, 0).Value = "999"
+                f.CmdChk6.PerformClick()
+                Assert.Contains("サブNo.（999）が、サブNo.に存在しない。", f.RecvText.Text)
+            End Sub, withRAS:=True)
+    End Sub
+
+    ''' <summary>
+    ''' Hands one RRI or RRD record of a single field with the given attribute, width and decimals
+    ''' to the form's receive step, as the exchange does, and returns what the grid row shows.
+    ''' </summary>
+    Private Shared Function Received(ByVal f As Global.V2JEHCTest.V2JEHCTest2, ByVal kind As String, ByVal atr As String, ByVal field As String, ByVal width As Integer, ByVal decimals As Integer) As String
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim part As String = If(kind = "RRI", "RCPI", "RCPD")
+        Dim setting As New Dictionary(Of String, Object) From {
+            {part & "TableHeader", New String() {"x"}}, {part & "TableLength", New Integer() {width}},
+            {part & "TableATR", New String() {atr}}, {part & "TableSSU", New Integer() {decimals}},
+            {If(kind = "RRI", "I", "D") & "ColumnStyle", New DataGridViewContentAlignment(1) {}}}
+        For Each pair As KeyValuePair(Of String, Object) In setting
+            f.GetType().GetField(pair.Key, flags).SetValue(f, pair.Value)
+        Next
+        Dim table As DataTable = CType(f.GetType().GetField(part & "DataTable", flags).GetValue(f), DataTable)
+        table.Reset()
+        table.Columns.Add("x")
+        f.DriveMode = kind & "   "
+        Dim record As Byte() = Device.SJIS.GetBytes("A" & kind.Substring(1) & "   0001" & field)
+        f.GetType().GetMethod(kind & "Recv", flags).Invoke(f, New Object() {record, record.Length, record.Length})
+        Application.DoEvents()
+        Return CStr(table.Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub RecordFields_ShowLargeNumbersBlankPaddedSignsAndEveryFractionDigit()
+        Dim f As New Global.V2JEHCTest.V2JEHCTest2("0001", "127.0.0.1", 33334, 33335, "3000", "Y", 100)
+        f.Show()
+        Try
+            Assert.Equal("40000", Received(f, "RRD", "I", "40000", 5, 0))
+            Assert.Equal("40000", Received(f, "RRI", "I", "40000", 5, 0))
+            Assert.Equal("-12.5℃", Received(f, "RRD", "S", "  -125℃", 8, 1))
+            Assert.Equal("12.5％", Received(f, "RRD", "N", "00125％", 7, 1))
+            Assert.Equal("12.5％", Received(f, "RRI", "N", "00125％", 7, 1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RangeCheckAndWriteFormat_ReadIntegersColonValuesAndDatesAndReportNonNumbers()
+        Dim f As New Global.V2JEHCTest.V2JEHCTest2("0001", "127.0.0.1", 33334, 33335, "3000", "Y", 100)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        ' SetAChk(value, variable, kind, bound, reference, length, decimals, attribute, ErrTXT, ErrRC)
+        Dim check As Func(Of Object(), Object()) =
+            Function(args)
+                f.GetType().GetMethod("SetAChk", flags).Invoke(f, args)
+                Return args
+            End Function
+        Assert.Contains("より大きい", CStr(check({"50", "V", "H", 2, "30", 2, 0, "I", "", 0})(8)))
+        Assert.Equal(0, check({"5", "V", "T", 0, "6", 1, 0, "I", "", 0})(9))
+        Assert.Contains("より小さい", CStr(check({":12.5℃", "V", "H", 1, "+0300℃", 7, 1, "S", "", 0})(8)))
+        Assert.Contains("数値でない", CStr(check({"abc℃", "V", "H", 1, "+0300℃", 7, 1, "S", "", 0})(8)))
+        Assert.Contains("数値でない", CStr(check({"abc％", "V", "T", 0, "0500％", 6, 0, "N", "", 0})(8)))
+
+        ' EDTstr(result, value, length, decimals, attribute)
+        Dim format As Func(Of String, Integer, Integer, String, String) =
+            Function(value, length, decimals, atr)
+                Dim args As Object() = {Nothing, value, length, decimals, atr}
+                f.GetType().GetMethod("EDTstr", flags).Invoke(f, args)
+                Return CStr(args(0))
+            End Function
+        Assert.Equal("20130529", format("2013/05/29", 8, 0, "D"))
+        Assert.Equal("+0125℃", format(":12.5℃", 7, 1, "S"))
+        f.Dispose()
     End Sub
 
     ''' <summary>Whether the control lies wholly within its form's client area.</summary>
@@ -175,6 +277,27 @@ Public Class V2JEHCTest2Tests
                 Assert.Equal(9, lines.Length)
                 Assert.Equal("ﾒｰｶ,分類,識,ｻﾌﾞ,変数,開始,長,小,属,連s,Lv,略名,名称,Mpt,END", lines(0))
                 Assert.StartsWith("XX,4144,SSC,01,SCMD,001,018,0,O,01,0,調理MD設,", lines(1))
+
+                ' A file that cannot be written is reported.
+                f.SaveFileDialog2.FileName = "/proc/V2JEHCTest2Tests.csv"
+                Dim shown As New List(Of String)
+                Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+                AddHandler answer.Tick,
+                    Sub()
+                        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                            Dim text As FieldInfo = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                            If text IsNot Nothing Then
+                                shown.Add(CStr(text.GetValue(open)))
+                                open.Close()
+                            ElseIf open IsNot f AndAlso open.Modal AndAlso open.AcceptButton IsNot Nothing Then
+                                open.AcceptButton.PerformClick()
+                            End If
+                        Next
+                    End Sub
+                answer.Start()
+                f.CmdCsvRFD.PerformClick()
+                answer.Dispose()
+                Assert.Single(shown)
             End Sub)
     End Sub
 

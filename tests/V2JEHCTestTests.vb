@@ -147,6 +147,56 @@ Public Class V2JEHCTestTests
     End Sub
 
     <Fact>
+    Public Sub Checks_ReportABlankSubAndGoOnToTheNextRow()
+        Using sim As New Device006()
+            Dim f As Global.V2JEHCTest.V2JEHCTest1 = Start005()
+            Try
+                For Each read As Button In {f.CmdRFD, f.CmdRFS, f.CmdRE}
+                    Assert.Empty(Click(f, read))
+                Next
+                For Each check As KeyValuePair(Of DataGridView, Button) In {
+                        New KeyValuePair(Of DataGridView, Button)(f.FormatGrid, f.ChkBut1),
+                        New KeyValuePair(Of DataGridView, Button)(f.SettingGrid, f.ChkBut2),
+                        New KeyValuePair(Of DataGridView, Button)(f.ErrorGrid, f.ChkBut3)}
+                    check.Key(3, 1).Value = ""
+                    f.RecvLogText.Text = ""
+                    check.Value.PerformClick()
+                    Assert.Contains("2行目：サブが、設定されていない。", f.RecvLogText.Text)
+                    Assert.Contains("3行目：", f.RecvLogText.Text)
+                Next
+            Finally
+                f.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RKAndRLD_ReadRepliesWhoseHeaderCameFirstAndShowTheFirstHour()
+        Dim f As Global.V2JEHCTest.V2JEHCTest1 = Start005()
+        Dim device As System.Net.Sockets.TcpListener = Nothing
+        Try
+            ' RK's header alone first, then the record.
+            device = Scripted("AK    0001", "CK 4144  CSV-E10             00001     ")
+            Assert.Empty(Click(f, f.CmdRK))
+            Assert.Equal("WK    0001CK 4144  CSV-E10             00001     ", f.WKTEXT.Text)
+            device.Stop()
+
+            ' A log row of 00:15:30, read with 006's format.
+            Using sim As New Device006()
+                Assert.Empty(Click(f, f.CmdRFD))
+            End Using
+            Dim rows As String()() = CType(GetType(V2TCPSCCK.Form1).GetField("DT", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(New V2TCPSCCK.Form1()), String()())
+            Dim row As String = rows(20)(0).Replace("20130529090030", "20130529001530")
+            device = Scripted("ALD   0001" & row.Substring(0, row.Length - 1) & "Y")
+            Assert.Empty(Click(f, f.CmdRLD))
+            Assert.Equal("2013/05/29 0:15:30", f.MonitorGrid(0, 0).FormattedValue)
+        Finally
+            If device IsNot Nothing Then device.Stop()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecvSet_AcceptsTheExpectedReplyAndTheRefusalsAndFlagsTheRest()
         Dim f As New Global.V2JEHCTest.V2JEHCTest1()
         f.Show()
@@ -158,6 +208,10 @@ Public Class V2JEHCTestTests
             Assert.Equal("NAK   0001", parse("NAK   0001"))
             Assert.Equal("フォーマット エラー:AD    0001data", parse("AD    0001data"))
             Assert.Equal("受信長エラー:AFD   001", parse("AFD   001"))
+            Assert.Equal("ETC   0001", parse("ETC   0001"))
+            ' The catch-all mode takes the refusals too.
+            f.DriveMode = "TC    "
+            Assert.Equal("NAK   0001", parse("NAK   0001"))
             ' WK is answered with AK, which also fills the machine info.
             f.DriveMode = "WK    "
             Assert.Equal("AK    0001CK 4144  CSV-E10             00001     ", parse("AK    0001CK 4144  CSV-E10             00001     "))

@@ -246,6 +246,41 @@ Public Class V2TCPClientSTests
     End Sub
 
     <Fact>
+    Public Sub Replies_InPiecesOrOutOfTheUsualAreLoggedAndEndTheExchange()
+        Dim f As V2TCPClientS.Form1 = Start007()
+        Dim device As TcpListener = Nothing
+        Try
+            Using Watchdog(60, "007 reading a reply")
+                ' The no-file reply is one of the known ones.
+                device = Scripted("NFND  0001")
+                Assert.Empty(Click(f.CmdRK))
+                Assert.Equal({"NFND  0001 : 10"}, Log(f))
+                device.Stop()
+
+                ' A fixed-length reply that comes in two pieces is read whole.
+                device = Scripted("AK    0001CK 4144  ", "CSV-E10             00001     ")
+                Assert.Empty(Click(f.CmdRK))
+                Assert.Equal({"AK    0001CK 4144  CSV-E10             00001      : 49"}, Log(f))
+                device.Stop()
+
+                ' RLD rows before RFD gave their length are shown with a length error.
+                device = Scripted("ALD   000120130529090030Y")
+                Assert.Empty(Click(f.CmdRLD))
+                Assert.Equal({" : 25", ":受信データー長が正しくありません：25≠0Byt"}, Log(f))
+                device.Stop()
+
+                ' A row that says more are coming, then silence, ends in the timeout.
+                device = Scripted("AE    0001" & New String("x"c, 79) & "N")
+                Assert.Empty(Click(f.CmdRE))
+                Assert.Equal("★受信タイムアウトしました。RcvWait=1,000ms (RE    0001)", f.TextBox2.Text)
+            End Using
+        Finally
+            If device IsNot Nothing Then device.Stop()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Request_ToADeviceThatDoesNotAnswer_TimesOutWithItsMessage()
         Dim silent As New TcpListener(IPAddress.Loopback, 33334)
         Dim f As V2TCPClientS.Form1 = Start007()

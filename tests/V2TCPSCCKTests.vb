@@ -28,6 +28,8 @@ Public Class V2TCPSCCKTests
             Assert.EndsWith("Y", rfd(34))
 
             Assert.Equal("NAK   0001", Ask("XX    0001", 33335))
+            ' Clients that connect and send nothing do not hold the device.
+            Assert.Equal("AK    0001CK 4144  CSV-E10             00001     ", AskAfterSilentClients("RK    0001", 33335))
         Finally
             Disconnect(f)
         End Try

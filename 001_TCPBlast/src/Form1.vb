@@ -171,11 +171,13 @@ Public Class Form1
 
   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
+    ' TextBox3 must hold a number because the text is converted implicitly; other text leaves
+    ' the click without effect. It is read only here, so an edit made while listening takes
+    ' effect after the next start.
+    If Not IsNumeric(TextBox3.Text) Then Exit Sub
     Button1.Enabled = False
     Button2.Enabled = True
 
-    ' TextBox3 must hold a whole number because the text is converted implicitly. It is read only
-    ' here, so an edit made while listening takes effect after the next start.
     WAT = TextBox3.Text
     objTcpListener.Start()
     ' Timer1 has no Interval set in the designer, so it ticks at the Windows Forms default of 100
@@ -227,6 +229,7 @@ Public Class Form1
 
       ' Reads until no more data is waiting, then answers once. Each read replaces strReceived, so
       ' the request is taken from the last read only, at most 256 bytes.
+      Try
       Do
         If objNetworkStream.DataAvailable = True Then
           'クライアントからデータ受信
@@ -302,11 +305,17 @@ Public Class Form1
             ' One request per connection. The connection is closed after the reply, even if the
             ' client sends more.
             Exit Do
+          ElseIf Not objTcpClient.Client.Poll(1000000, System.Net.Sockets.SelectMode.SelectRead) OrElse objTcpClient.Available = 0 Then
+            ' Nothing came within a second, or the client closed without sending: no request.
+            Exit Do
           End If
         End If
       Loop
-
-      objTcpClient.Close()
+      Catch ex As System.IO.IOException
+        ' The client left during the reply; the rows not yet sent are dropped.
+      Finally
+        objTcpClient.Close()
+      End Try
 
     End With
 
@@ -318,9 +327,9 @@ Public Class Form1
     Dim RT As String = ""
     Dim ix As Integer
 
-    For ix = 0 To 6
+    For ix = 0 To Math.Min(6, System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList.Length - 1)
       RT = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList(ix).ToString()
-      If Len(RT) < 16 Then
+      If Len(RT) < 16 AndAlso InStr(RT, ":") = 0 Then
         Exit For
       End If
     Next

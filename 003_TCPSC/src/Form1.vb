@@ -192,10 +192,11 @@ Public Class Form1
 
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' CInt would throw on empty or non-numeric text, so such text leaves the click without
+        ' effect. Decimal text is rounded to a whole number.
+        If Not IsNumeric(TextBox3.Text) Then Exit Sub
         Button1.Enabled = False
         Button2.Enabled = True
-        ' CInt throws on empty or non-numeric text, and in that case neither the listener nor the
-        ' timer starts. Decimal text is rounded to a whole number.
         WAT = CInt(TextBox3.Text)
         ' The listener is started before the timer because Pending throws
         ' InvalidOperationException on a listener that has not been started.
@@ -239,7 +240,9 @@ Public Class Form1
             ' Checking Pending keeps AcceptTcpClient from blocking the UI thread when no client is
             ' waiting. At most one connection is served per tick.
             If .Pending() = False Then Exit Sub
-            With .AcceptTcpClient()
+            Dim objTcpClient As Net.Sockets.TcpClient = .AcceptTcpClient()
+            With objTcpClient
+                Try
                 With .GetStream()
                     Do
                         If .DataAvailable = True Then
@@ -249,8 +252,8 @@ Public Class Form1
                             strMsg = _
                                 System.Text.Encoding.Default.GetString(bytRcvDt, 0, intMsgLen)
                         Else
-                            ' Until the first Read, strMsg is Nothing and the loop keeps polling
-                            ' the stream. The request is handled at the first check that finds no
+                            ' Until the first Read, strMsg is Nothing and the loop waits for the
+                            ' request. The request is handled at the first check that finds no
                             ' more data waiting.
                             If Not (strMsg Is Nothing) Then
                                 TextBox1.Text = "クライアントから「" & strMsg & "」を受信しました。"
@@ -329,12 +332,20 @@ Public Class Form1
                                 End If
                                 ' Only one request is handled per connection.
                                 Exit Do
+                            ElseIf Not objTcpClient.Client.Poll(1000000, Net.Sockets.SelectMode.SelectRead) OrElse objTcpClient.Available = 0 Then
+                                ' Nothing came within a second, or the client closed without
+                                ' sending: there is no request to answer.
+                                Exit Do
                             End If
                         End If
                     Loop
                 End With
-                ' Closing here ends the connection for every command, including unknown ones.
-                .Close()
+                Catch ex As System.IO.IOException
+                    ' The client left during the reply; the records not yet sent are dropped.
+                Finally
+                    ' Closing here ends the connection for every command, including unknown ones.
+                    .Close()
+                End Try
             End With
         End With
 
@@ -346,12 +357,12 @@ Public Class Form1
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim RR As String = ""
-        ' A dotted IPv4 address is at most 15 characters and IPv6 text is usually longer, so the
-        ' first entry under 16 characters is shown. Only the first seven entries are checked; if
-        ' none is short enough, the last one read is shown.
-        For i As Integer = 0 To 6
+        ' A dotted IPv4 address is at most 15 characters and IPv6 text holds colons, so the first
+        ' entry under 16 characters without a colon is shown. Only the first seven entries are
+        ' checked; if none is an IPv4 address, the last one read is shown.
+        For i As Integer = 0 To Math.Min(6, System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList.Length - 1)
             RR = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList(i).ToString()
-            If Len(RR) < 16 Then Exit For
+            If Len(RR) < 16 AndAlso InStr(RR, ":") = 0 Then Exit For
         Next
         IPadd.Text = RR
         Port.Text = intPortNo

@@ -72,9 +72,11 @@ Public Class Form1
                 New String() {""}
                 }
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' The text must convert to a whole number of milliseconds; other text leaves the click
+        ' without effect.
+        If Not IsNumeric(TextBox3.Text) Then Exit Sub
         Button1.Enabled = False
         Button2.Enabled = True
-        ' The text must convert to a whole number of milliseconds.
         WAT = TextBox3.Text
         objTcpListener.Start()
         Timer1.Start()
@@ -97,7 +99,9 @@ Public Class Form1
             ' connects.
             If .Pending = False Then Exit Sub
             'クライアントの接続を受け入れる
-            With .AcceptTcpClient
+            Dim objTcpClient As TcpClient = .AcceptTcpClient
+            With objTcpClient
+                Try
                 'データの送受信にはネットワークストリームオブジェクトを取得
                 With .GetStream
                     Dim MX() As Integer = {0, 7, 9, 0, 3, 0, 0, 0}
@@ -178,11 +182,19 @@ Public Class Form1
                                     TextBox2.Text = ""
                                 End If
                                 Exit While
+                            ElseIf Not objTcpClient.Client.Poll(1000000, SelectMode.SelectRead) OrElse objTcpClient.Available = 0 Then
+                                ' Nothing came within a second, or the client closed without
+                                ' sending: there is no request to answer.
+                                Exit While
                             End If
                         End If
                     End While
                 End With
-                .Close()
+                Catch ex As System.IO.IOException
+                    ' The client left during the reply; the lines not yet sent are dropped.
+                Finally
+                    .Close()
+                End Try
             End With
         End With
     End Sub
@@ -196,11 +208,11 @@ Public Class Form1
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ip As String = ""
-        For i As Integer = 0 To 6
-            ' A dotted IPv4 address is at most 15 characters, so this takes the first one and
-            ' passes over longer IPv6 entries.
+        For i As Integer = 0 To Math.Min(6, Dns.GetHostEntry(Dns.GetHostName).AddressList.Length - 1)
+            ' A dotted IPv4 address is at most 15 characters and holds no colon, so this takes the
+            ' first one and passes over IPv6 entries.
             ip = Dns.GetHostEntry(Dns.GetHostName).AddressList(i).ToString
-            If Len(ip) < 16 Then
+            If Len(ip) < 16 AndAlso InStr(ip, ":") = 0 Then
                 Exit For
             End If
         Next

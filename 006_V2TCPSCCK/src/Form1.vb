@@ -652,6 +652,8 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button1.Click
 
+        ' Non-numeric text would make CInt throw, so it leaves the click without effect.
+        If Not IsNumeric(TextBox3.Text) Then Exit Sub
         Button1.Enabled = False
         Button2.Enabled = True
         '"WAT定数"を隠してたので…追加
@@ -711,6 +713,7 @@ Public Class Form1
         '受信ストリームの確立
         objNetworkStream = objTcpClient.GetStream
 
+        Try
         With objNetworkStream
             Do
                 If .DataAvailable Then
@@ -1176,14 +1179,21 @@ Public Class Form1
                         End If
 
                         Exit Do
+                    ElseIf Not objTcpClient.Client.Poll(1000000, SelectMode.SelectRead) OrElse objTcpClient.Available = 0 Then
+                        ' Nothing came within a second, or the client closed without sending:
+                        ' there is no request to answer.
+                        Exit Do
                     End If
 
                 End If
             Loop
 
         End With
-
-        objTcpClient.Close()
+        Catch ex As System.IO.IOException
+            ' The client left during the reply; the rows not yet sent are dropped.
+        Finally
+            objTcpClient.Close()
+        End Try
 
     End Sub
 
@@ -1327,11 +1337,11 @@ Public Class Form1
 
         ' 自分に割り当てられているすべてのIPアドレスを取得し、
         ' リモート接続用のIPアドレスを探す
-        For i As Integer = 0 To 6
+        For i As Integer = 0 To Math.Min(6, Dns.GetHostEntry(Dns.GetHostName()).AddressList.Length - 1)
             myIP = Dns.GetHostEntry(Dns.GetHostName()).AddressList(i).ToString()
 
             ' IPv6のアドレスを省く
-            If Len(myIP) < 16 Then
+            If Len(myIP) < 16 AndAlso InStr(myIP, ":") = 0 Then
                 Exit For
             End If
         Next

@@ -66,14 +66,14 @@ Loop1:
 								ResBase = 0
 								ResLen = 0
 								' Any reply with a readable code stops the timeout, even if more
-								' bytes are still to come.
+								' bytes are still to come; a row flagged N starts it again.
 								ThTimer.Change(Timeout.Infinite, Timeout.Infinite)
 								Select Case strCode
 									Case "NAK   "				'機器No不一致
 										ResBase = 10
 									Case "NRDY  "			'送信不可
 										ResBase = 10
-									Case "NFND   "				'No File Found
+									Case "NFND  "				'No File Found
 										ResBase = 10
 									Case "AE    "		'受信応答完了
 										ResBase = 90
@@ -275,14 +275,17 @@ Loop1:
 										Exit Do
 								End Select
 								' A "Y" flag ends the exchange; with "N" the consumed bytes are
-								' dropped and any longer remainder is parsed again.
-								If ResLen = 1 Then
+								' dropped and any longer remainder is parsed again. A row length
+								' still 0 (its AF* reply not read yet) is checked as fixed length.
+								If ResLen = 1 And ResBase > 0 Then
 									strTxtFull = bytMid(ResStr, 1, ResBase)
 									Len = bytLen(ResStr)
 									TextBox2.AppendText(strTxtFull & " : " & ResBase & "/" & Len & vbCrLf)
 									If Strings.Right(strTxtFull, 1) = "Y" Then						'データー有り応答
 										Exit Do
 									Else											  'データー無し応答
+										' More rows are to come: the timeout runs again until they do.
+										ThTimer.Change(2000, Timeout.Infinite)
 										If Len > ResBase Then
 											ResStr = bytMid(ResStr, ResBase + 1, Len - ResBase)
 											' A shorter remainder stays in ResStr and the loop
@@ -296,7 +299,9 @@ Loop1:
 									End If
 								Else
 									' Fixed-length replies are logged whole, checked against
-									' ResBase, and always end the exchange.
+									' ResBase, and always end the exchange. A short one first waits
+									' up to 2000 ms for the rest.
+									If bytLen(ResStr) < ResBase AndAlso objTcpClient.Client.Poll(2000000, SelectMode.SelectRead) AndAlso .DataAvailable Then Continue Do
 									strTxtFull = bytMid(ResStr, 1, ResBase)
 									Len = bytLen(ResStr)
 									TextBox2.AppendText(strTxtFull & " : " & Len & vbCrLf)

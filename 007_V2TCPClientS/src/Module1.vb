@@ -11,20 +11,20 @@ Module Module1
     Public Function bytMid(ByVal buf As String, ByVal S As Integer, ByVal L As Integer) As String
         Dim ByteData() As Byte
         ByteData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(buf)
-        ' Bytes are decoded with Encoding.Default, the system code page.
-        bytMid = System.Text.Encoding.Default.GetString(ByteData, S - 1, L)
+        ' Bytes are decoded with the same Shift_JIS they were encoded with.
+        bytMid = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(ByteData, S - 1, L)
     End Function
 
     Public Function bytLeft(ByVal buf As String, ByVal L As Integer) As String
         Dim ByteData() As Byte
         ByteData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(buf)
-        bytLeft = System.Text.Encoding.Default.GetString(ByteData, 0, L)
+        bytLeft = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(ByteData, 0, L)
     End Function
 
     Public Function bytRight(ByVal buf As String, ByVal L As Integer) As String
         Dim ByteData() As Byte
         ByteData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(buf)
-        bytRight = System.Text.Encoding.Default.GetString(ByteData, bytLen(buf) - L, L)
+        bytRight = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(ByteData, bytLen(buf) - L, L)
     End Function
 
     ''' <summary>

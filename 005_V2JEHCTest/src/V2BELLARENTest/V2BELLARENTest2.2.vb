@@ -32,7 +32,7 @@ Partial Public Class V2JEHCTest2
                 intRowCount = RCPDFMTDataTable.Rows.IndexOf(DRow) + 1
 
                 'メーカーチェック
-                If DRow(0) = "" Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", DRow(0)) = 0 Then
+                If Len(DRow(0)) <> 2 Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", DRow(0)) = 0 Then
                     ErrMsg += "メーカーが、正しく設定されていない。 メーカー=" & DRow(0) & " / "
                 End If
 
@@ -49,12 +49,10 @@ Partial Public Class V2JEHCTest2
                 'サブチェック
                 If Trim(DRow(3)) = "" Then
                     ErrMsg += "サブが、設定されていない。  / "
-                End If
-
-                ' Sub numbers must run 1, 2, 3 and so on. On a gap the expected counter restarts
-                ' at the found value + 1, so one gap gives one message: subs 1, 2, 5, 6 report
-                ' "3～5" on row 3 and row 4 passes.
-                If Int(DRow(3)) = sub1 Then
+                    ' Sub numbers must run 1, 2, 3 and so on. On a gap the expected counter restarts
+                    ' at the found value + 1, so one gap gives one message: subs 1, 2, 5, 6 report
+                    ' "3～5" on row 3 and row 4 passes.
+                ElseIf Int(DRow(3)) = sub1 Then
                     sub1 += 1
                 Else
                     ErrMsg += "サブが、連続していない。　サブ＝" & sub1 & "～" & Int(DRow(3)) & "/ " & vbNewLine
@@ -133,9 +131,9 @@ Partial Public Class V2JEHCTest2
                         ErrMsg += "日付の少数が０桁でない。少数=" & DRow(7) & " / "
                     End If
                 End If
-                ' The attribute must be a single letter from the list. The empty test is needed
+                ' The attribute must be a single letter from the list. The length test is needed
                 ' for the same InStr reason as the maker code.
-                If DRow(8) = "" Or InStr(1, "TMAOWSNRDFI", DRow(8)) = 0 Then
+                If Len(DRow(8)) <> 1 Or InStr(1, "TMAOWSNRDFI", DRow(8)) = 0 Then
                     ErrMsg += "属性が、正しく設定されていない。 属性=" & DRow(8) & " / "
                 End If
 
@@ -182,7 +180,7 @@ Partial Public Class V2JEHCTest2
                 End If
 
                 'Lvチェック
-                If DRow(10) = "" Or InStr(1, "01", DRow(10)) = 0 Then
+                If Len(DRow(10)) <> 1 Or InStr(1, "01", DRow(10)) = 0 Then
                     ErrMsg += "設定Lvが、0/1 に設定されていない。 Lv=" & DRow(10) & " / "
                 End If
                 If Trim(DRow(11)) = "" Then
@@ -193,7 +191,7 @@ Partial Public Class V2JEHCTest2
                 End If
 
                 'Mpｔチェック
-                If "ACS".IndexOf(DRow(13)) < 0 Then
+                If Len(DRow(13)) <> 1 Or "ACS".IndexOf(DRow(13)) < 0 Then
                     ErrMsg += "Mtpが、正しく設定されていない。 Mpt=" & DRow(13) & " / "
                 End If
                 'End="Y"チェック
@@ -238,8 +236,7 @@ Partial Public Class V2JEHCTest2
 
         'チェックスタート
         If RCPIGrid.RowCount = 0 Then
-            ' These messages are logged only with row 1's line, and the loop runs only when both
-            ' tables have rows.
+            ' These messages are logged with row 1's line, or alone when a table has no rows.
             ErrMsg += "** RCPインデックスが、読み込まれていない。 / " & vbNewLine
         End If
         If RCPDGrid.RowCount = 0 Then
@@ -264,7 +261,7 @@ Partial Public Class V2JEHCTest2
                     sub1 = bsubNo + 1
                 End If
                 'FGチェック
-                If DRow(1) = "" Or InStr(1, "FN", DRow(1)) = 0 Then
+                If Len(DRow(1)) <> 1 Or InStr(1, "FN", DRow(1)) = 0 Then
                     ErrMsg += "検索FGが、F/N でない。 FG=" & DRow(1) & " / "
                 End If
                 'サブNo.チェック
@@ -276,8 +273,10 @@ Partial Public Class V2JEHCTest2
                         ErrMsg += "NextNo（" & CStr(intCount) & "）が、サブNo.に存在しない。  / "
                     End If
                 End If
-                If DRow(3) = "" Or InStr(1, "YN", DRow(3)) = 0 Then
+                If Len(DRow(3)) <> 1 Or InStr(1, "YN", DRow(3)) = 0 Then
                     ErrMsg += "登録FGが、Y/N に設定されていない。 FG=" & DRow(3) & " / "
+                ElseIf DRow(3) = "Y" Then
+                    ' A registered sub No. must have its RCP data row.
                     ca = 0
                     For Each DR As DataRow In RCPDGrid.DataSource.Rows
                         ' RCPD rows are matched to this index row by the sub number in their first
@@ -291,13 +290,13 @@ Partial Public Class V2JEHCTest2
                         ErrMsg += "サブNo.（" & CStr(bsubNo) & "）が、RCPデーターに存在しない。 / " & vbNewLine
                     End If
                 End If
-                If DRow(4) = "" Or InStr(1, "YN", DRow(4)) = 0 Then
+                If Len(DRow(4)) <> 1 Or InStr(1, "YN", DRow(4)) = 0 Then
                     ErrMsg += "開始FGが、Y/N に設定されていない。 FG=" & DRow(4) & " / "
                 End If
-                If DRow(MptColumn) = "" Or InStr(1, "SA", DRow(MptColumn)) = 0 Then
+                If Len(DRow(MptColumn)) <> 1 Or InStr(1, "SA", DRow(MptColumn)) = 0 Then
                     ErrMsg += "Mptが、S/A に設定されていない。 Mpt=" & DRow(MptColumn) & " / "
                 End If
-                If DRow(EndColumn) = "" Or InStr(1, "YN", DRow(EndColumn)) = 0 Then
+                If Len(DRow(EndColumn)) <> 1 Or InStr(1, "YN", DRow(EndColumn)) = 0 Then
                     ErrMsg += "ENDが、Y/N に設定されていない。 Mpt=" & DRow(EndColumn) & " / "
                 End If
 
@@ -312,6 +311,8 @@ Partial Public Class V2JEHCTest2
                 RecvText.Text &= "【RCV-RRI】：チェックＯＫ！" & vbNewLine
                 Call scrolltext(RecvText)
             End If
+        Else
+            RecvText.Text &= "【RCV-RRI】：" & ErrMsg & vbNewLine
         End If
     End Sub
 

@@ -239,6 +239,11 @@ Partial Public Class V2JEHCTest2
 
 
         gDriveMode = "WRI   "
+        ' Like the read, the write needs the format rows each cell is paired with.
+        If RCPIFMTDataTable.Rows.Count = 0 Then
+            SendText.Text = "【ERR】RCP Index Format を読み込んでから実行してください！"
+            Exit Sub
+        End If
 
         ' Rows are sent in SelectedRows order, which need not match their on-screen order.
         For Each r As System.Windows.Forms.DataGridViewRow In Me.RCPIGrid.SelectedRows
@@ -321,6 +326,10 @@ Partial Public Class V2JEHCTest2
 
 
         gDriveMode = "WRD   "
+        If RCPDFMTDataTable.Rows.Count = 0 Then
+            SendText.Text = "【ERR】RCP Data Format を読み込んでから実行してください！"
+            Exit Sub
+        End If
 
         For Each r As System.Windows.Forms.DataGridViewRow In Me.RCPDGrid.SelectedRows
             ckno += 1
@@ -403,14 +412,14 @@ Partial Public Class V2JEHCTest2
     Private Sub CSVOUT(ByVal CsvFile As System.Data.DataTable)
 
         If SaveFileDialog2.ShowDialog() = DialogResult.OK Then
-
+            Dim csvstr As System.IO.StreamWriter = Nothing
 
             Try
                 'StreamWriterを開く
                 With CsvFile
                     ' Overwrites any existing file at that path. Shift_JIS keeps the half-width
                     ' katakana headers readable in Japanese spreadsheet tools.
-                    Dim csvstr As New System.IO.StreamWriter( _
+                    csvstr = New System.IO.StreamWriter( _
                         SaveFileDialog2.FileName, _
                             False, _
                                 System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -476,12 +485,13 @@ Partial Public Class V2JEHCTest2
                         '改行
                         csvstr.Write(ControlChars.CrLf)
                     Next
-                    'StreamWriterを閉じる
-                    csvstr.Close()
 
                 End With
 
             Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                If csvstr IsNot Nothing Then csvstr.Close()
             End Try
         End If
 

@@ -221,6 +221,9 @@ keepGoing:
                             RetryCount = 99
                             RecvEndFLG = True
                             Exit Do
+                        Else
+                            ' The header is decoded again with the whole reply below.
+                            tempStr = ""
                         End If
                     End If
                     ' A full reply is a multiple of 64 bytes, but only the first 64 are decoded

@@ -238,15 +238,17 @@ Public Class V2JEHCTest3
         ftp1.DownloadFile(FTPPicRBox.Text, TFile, False)
         ftp1.CloseConnection()
 
+        Dim fs As System.IO.FileStream = Nothing
         Try
             'ファイルオープン
-            Dim fs As New System.IO.FileStream(TFile, System.IO.FileMode.Open)
+            fs = New System.IO.FileStream(TFile, System.IO.FileMode.Open)
             'PictureBox.Imageに設定する
             PictureBox1.Image = Image.FromStream(fs)
-            '後処理
-            fs.Close()
         Catch ex As Exception
-
+            RecvText.Text += ex.Message & vbCrLf
+        Finally
+            '後処理
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
     End Sub
@@ -525,9 +527,13 @@ Public Class V2JEHCTest3
                                 ' columns. The Finally block below recreates it if it is still
                                 ' Nothing.
                                 If Not RCDataTable Is Nothing Then
-                                    RCDataTable.Clear()
-                                    RCDataTable.Reset()
-                                    RCDataTable = Nothing
+                                    ' RCGrid is bound to the table, so it is dropped on the form's thread.
+                                    Me.Invoke(New MethodInvoker(
+                                        Sub()
+                                            RCDataTable.Clear()
+                                            RCDataTable.Reset()
+                                            RCDataTable = Nothing
+                                        End Sub))
                                 End If
                                 i = 0
                                 ' Each format record is 86 bytes: a 10-byte header plus the 76
@@ -675,6 +681,8 @@ Public Class V2JEHCTest3
         Dim i As Integer = 0
         Dim j As Integer = 0
         Dim strTempString As String = ""
+        ' A buffer of its own: the receive thread goes on resizing the form's one meanwhile.
+        Dim bytReceiveBuffer1() As Byte
         For i = 0 To bytTempBuffer.Length - 1 Step 86
             RCFMTDataRow = RCFMTDataTable.NewRow()
             bufp = 10
@@ -721,6 +729,7 @@ Public Class V2JEHCTest3
         Dim bufp As Integer = 10
         Dim j As Integer
         Dim strTempString As String = ""
+        Dim bytReceiveBuffer1() As Byte
         If RCFMTDataTable.Rows.Count > 0 Then
             RCDataRow = RCDataTable.NewRow()
             bufp = 10
@@ -806,7 +815,7 @@ Public Class V2JEHCTest3
                     LastData = s
                 Case "NRDY  "
                     LastData = s
-                Case "ETC    "
+                Case "ETC   "
                     LastData = s
                 Case Else
                     LastData = "フォーマット エラー:" + s

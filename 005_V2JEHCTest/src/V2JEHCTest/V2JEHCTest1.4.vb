@@ -133,6 +133,9 @@ Namespace V2JEHCTest
 
                             ' データー送信完了タイマスタート
                             stTime = Now.Ticks
+                        Else
+                            ' Each wait for the next records gets the whole timeout again.
+                            stTime = Now.Ticks
                         End If
 
                         Do
@@ -244,7 +247,8 @@ Namespace V2JEHCTest
                                             Exit Do
                                         Case Else
                                             ' 今までのままの処理を行う
-
+                                            ' The header is read again with the whole reply below.
+                                            RecvdataSet = ""
                                     End Select
                                 End If
 
@@ -597,6 +601,8 @@ Namespace V2JEHCTest
             Dim i As Integer = 0
             Dim j As Integer = 0
             Dim dtRecvSet As String = ""
+            ' A buffer of its own: the receive thread goes on resizing the form's one meanwhile.
+            Dim bytReceiveBuffer1() As Byte
 
             ' bytTempBuffer.Length is a whole multiple of 101 here, because the caller dispatches
             ' only on that condition.
@@ -669,6 +675,7 @@ Namespace V2JEHCTest
             Dim i As Integer = 0
             Dim j As Integer = 0
             Dim dtRecvSet As String = ""
+            Dim bytReceiveBuffer1() As Byte
 
             For j = 0 To bytTempBuffer.Length - 1 Step 90
                 ' データテーブルの行を作成
@@ -736,6 +743,7 @@ Namespace V2JEHCTest
             Dim i As Integer = 0
             Dim j As Integer = 0
             Dim dtRecvSet As String = ""
+            Dim bytReceiveBuffer1() As Byte
 
             For j = 0 To bytTempBuffer.Length - 1 Step 92
                 ' データテーブルの行を作成

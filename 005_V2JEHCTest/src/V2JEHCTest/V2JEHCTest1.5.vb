@@ -12,6 +12,8 @@ Partial Public Class V2JEHCTest1
         Dim intLen As Integer = 0
         Dim intRecv As Integer
         Dim ReadString As String = ""
+        ' A buffer of its own: the receive thread goes on resizing the form's one meanwhile.
+        Dim bytReceiveBuffer1() As Byte
 
         ' Each record is 63 bytes, so the buffer length must be a multiple of 63, or the last
         ' record reads past the end of the array.
@@ -66,6 +68,7 @@ Partial Public Class V2JEHCTest1
         Dim intColumnByte As Integer = 10
         Dim sWord As String = Nothing
         Dim sData As String = Nothing
+        Dim bytReceiveBuffer1() As Byte
 
         ' Slot 0 is the time column, so the array needs Rows.Count+1 entries. Item(3) must stay
         ' within 1..Rows.Count.
@@ -94,8 +97,8 @@ Partial Public Class V2JEHCTest1
             RecvData = Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
 
             ' The "#" formats drop leading zeros, so a time of "093015" becomes 93015 and is shown
-            ' as "9:30:15".
-            MonDataRow(0) = CInt(MidB(RecvData, 11, 8)).ToString("####/##/##") & " " & CInt(MidB(RecvData, 19, 6)).ToString("##:##:##")
+            ' as "9:30:15", and "001530" as "0:15:30".
+            MonDataRow(0) = CInt(MidB(RecvData, 11, 8)).ToString("####/##/##") & " " & CInt(MidB(RecvData, 19, 6)).ToString("#0:00:00")
             For Each FcolumnByte In FormatDataTable.Rows
                 ' Field offsets in Item(5) skip the 24-byte prefix: the 10-byte code and number,
                 ' the 8-byte date and the 6-byte time.
@@ -197,8 +200,8 @@ Partial Public Class V2JEHCTest1
         End If
 
         ' Positive replies are accepted only when they match the expected mode or the mode is "ATC
-        ' ". Otherwise only negative replies pass and everything else is reported as a format
-        ' error.
+        ' ", which also takes the negative replies. Otherwise only negative replies pass and
+        ' everything else is reported as a format error.
         If recvMode = RecvCD Or recvMode = "ATC   " Then
             Select Case RecvCD
                 Case "AK    "
@@ -231,6 +234,8 @@ Partial Public Class V2JEHCTest1
                     RecvSet = s
                 Case "ALD   "
                     RecvSet = s
+                Case "NAK   ", "NFND  ", "NRDY  ", "ETC   "
+                    RecvSet = s
             End Select
         Else
             Select Case RecvCD
@@ -240,7 +245,7 @@ Partial Public Class V2JEHCTest1
                     RecvSet = s
                 Case "NRDY  "
                     RecvSet = s
-                Case "ETC    "
+                Case "ETC   "
                     RecvSet = s
                 Case Else
                     RecvSet = "フォーマット エラー:" & s

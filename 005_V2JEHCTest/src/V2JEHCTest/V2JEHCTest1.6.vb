@@ -32,8 +32,9 @@ Partial Public Class V2JEHCTest1
             For Each r In FormatDataTable.Rows
                 iNo = FormatDataTable.Rows.IndexOf(r)
                 iNo += 1
-                ' InStr returns 0 when the code is not found in the space-separated maker list.
-                If r.Item(0) = "" Or (InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", r.Item(0)) = 0) Then
+                ' InStr returns 0 when the code is not found in the space-separated maker list; a
+                ' code must be two letters, as a part of the list is found too.
+                If Len(r.Item(0)) <> 2 Or (InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", r.Item(0)) = 0) Then
                     errormei += "メーカーが、正しく設定されていない。 メーカー=" & r.Item(0) & " / " & vbCrLf
                 End If
                 If Trim(r.Item(1)) = "" Then
@@ -44,8 +45,7 @@ Partial Public Class V2JEHCTest1
                 End If
                 If Trim(r.Item(3)) = "" Then
                     errormei += "サブが、設定されていない。  / " & vbCrLf
-                End If
-                If Int(r.Item(3)) = SubNo Then
+                ElseIf Int(r.Item(3)) = SubNo Then
                     SubNo += 1
                 Else
                     errormei += "サブが、連続していない。　サブ＝" & CStr(SubNo) & "～" & Int(r.Item(3)) & "/ " & vbCrLf
@@ -101,10 +101,10 @@ Partial Public Class V2JEHCTest1
                         errormei += "日付の少数が０桁でない。少数=" & r.Item(7) & " / " & vbCrLf
                     End If
                 End If
-                If (r.Item(8) = "" Or (InStr(1, "TMAOWSNRDFI", r.Item(8)) = 0)) Then
+                If (Len(r.Item(8)) <> 1 Or (InStr(1, "TMAOWSNRDFI", r.Item(8)) = 0)) Then
                     errormei += "属性が、正しく設定されていない。 属性=" & r.Item(8) & " / " & vbCrLf
                 End If
-                If (r.Item(9) = "" Or (InStr(1, "NY", r.Item(9)) = 0)) Then
+                If (Len(r.Item(9)) <> 1 Or (InStr(1, "NY", r.Item(9)) = 0)) Then
                     errormei += "表示が、正しく設定されていない。 表示=" & r.Item(9) & " / " & vbCrLf
                 End If
                 If Trim(r.Item(11)) = "" Then
@@ -113,10 +113,10 @@ Partial Public Class V2JEHCTest1
                 If Trim(r.Item(12)) = "" Then
                     errormei += "画順が、設定されていない。  / " & vbCrLf
                 End If
-                If (r.Item(13) = "" Or (InStr(1, "01,02,03,04", r.Item(13)) = 0)) Then
+                If (Len(r.Item(13)) <> 2 Or (InStr(1, "01,02,03,04", r.Item(13)) = 0)) Then
                     errormei += "画属が、正しく設定されていない。 画属=" & r.Item(13) & " / " & vbCrLf
                 End If
-                If (r.Item(14) = "" Or (InStr(1, "NY", r.Item(14)) = 0)) Then
+                If (Len(r.Item(14)) <> 1 Or (InStr(1, "NY", r.Item(14)) = 0)) Then
                     errormei += "グラフが、正しく設定されていない。 グラフ=" & r.Item(14) & " / " & vbCrLf
                 End If
                 If Trim(r.Item(16)) = "" Then

@@ -38,7 +38,7 @@ Partial Public Class V2JEHCTest1
             For Each row In SettingDataTable.Rows
                 cno = SettingDataTable.Rows.IndexOf(row) + 1
                 'メーカーが存在しない時
-                If row(0) = "" Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", row(0)) = 0 Then
+                If Len(row(0)) <> 2 Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", row(0)) = 0 Then
                     MSG = MSG & "メーカーが、正しく設定されていない。 メーカー=" & row(0) & " / " & vbCrLf
                 End If
 
@@ -55,9 +55,8 @@ Partial Public Class V2JEHCTest1
                 'サブが存在しない時
                 If Trim(row(3)) = "" Then
                     MSG = MSG & "サブが、設定されていない。  / " & vbCrLf
-                End If
-                'サブが連続していない時
-                If (Int(row(3)) = sub_) Then
+                    'サブが連続していない時
+                ElseIf (Int(row(3)) = sub_) Then
                     'メッセージなし
                     sub_ = sub_ + 1
                 Else
@@ -96,7 +95,7 @@ Partial Public Class V2JEHCTest1
                 pos = Val(row(5)) + Val(row(6))
 
                 '属性を超えている場合
-                If row(8) = "" Or InStr(1, "TMAOWSNRDFI", row(8)) = 0 Then
+                If Len(row(8)) <> 1 Or InStr(1, "TMAOWSNRDFI", row(8)) = 0 Then
                     MSG = MSG & "属性が、正しく設定されていない。 属性=" & row(8) & " / " & vbCrLf
                 End If
                 '文字属性なのに少数がある場合
@@ -184,7 +183,7 @@ Partial Public Class V2JEHCTest1
                     End If
                 End If
                 '********設定Lv *****************************************************
-                If row(10) = "" Or InStr(1, "01", row(10)) = 0 Then
+                If Len(row(10)) <> 1 Or InStr(1, "01", row(10)) = 0 Then
                     MSG = MSG & "設定Lvが、0,1に設定されていない。 Lv=" & row(10) & " / " & vbCrLf
                 End If
                 '略名が存在しない時
@@ -250,7 +249,7 @@ Partial Public Class V2JEHCTest1
                 cno = ErrorDataTable.Rows.IndexOf(rowc) + 1
 
                 'メーカーが存在しない時
-                If rowc(0) = "" Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", rowc(0)) = 0 Then
+                If Len(rowc(0)) <> 2 Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", rowc(0)) = 0 Then
                     MSG = MSG & "メーカーが、正しく設定されていない。 メーカー=" & rowc(0) & " / "
                 End If
 
@@ -267,9 +266,8 @@ Partial Public Class V2JEHCTest1
                 'サブが存在しない時
                 If Trim(rowc(3)) = "" Then
                     MSG = MSG & "サブが、設定されていない。  / "
-                End If
-                'サブが連続していない時
-                If (Int(rowc(3)) = sub_) Then
+                    'サブが連続していない時
+                ElseIf (Int(rowc(3)) = sub_) Then
                     'メッセージなし
                     sub_ = sub_ + 1
                 Else
@@ -291,7 +289,7 @@ Partial Public Class V2JEHCTest1
                 End If
 
                 'Lvが存在しない時
-                If rowc(7) = "" Or InStr(1, "012345", rowc(7)) = 0 Then
+                If Len(rowc(7)) <> 1 Or InStr(1, "012345", rowc(7)) = 0 Then
                     MSG = MSG & "Lvが、0,1,2,3,4,5に設定されていない。 Lv=" & rowc(7) & " / "
                 End If
                 'END（最終行の場合は、ENDは"Y"でなければならない)

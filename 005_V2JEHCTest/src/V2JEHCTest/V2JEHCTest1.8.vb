@@ -71,14 +71,14 @@ Partial Public Class V2JEHCTest1
                     Message = Message + "マルチキーなのに、調理Mが設定されていない。  / " & vbCrLf
                 End If
                 ' A match forces i3 to 999 so the check below can tell a found key from a loop
-                ' that ran to the end.
+                ' that ran to the end, however many C rows there are.
                 For i3 = 0 To StartAreaCnt
                     If Sticks(3) = KeyNo(i3) Then
                         i3 = 999
                         Exit For
                     End If
                 Next
-                If i3 < 100 Then
+                If i3 <> 999 Then
                     Message = Message + "マルチキーなのに、存在しない調理Mを指定している。:" & Sticks(3) & " / " & vbCrLf
                 End If
             ElseIf Sticks(2) = "S" Then
@@ -90,9 +90,9 @@ Partial Public Class V2JEHCTest1
             End If
 
 
-            ' The empty test is needed because InStr with an empty search string returns 1, so an
-            ' empty value would otherwise pass.
-            If Sticks(4) = "" Or InStr(1, "HNTZ", Sticks(4)) = 0 Then
+            ' The length test is needed because InStr with an empty search string returns 1, and
+            ' finds two adjacent letters too, so such a value would otherwise pass.
+            If Len(Sticks(4)) <> 1 Or InStr(1, "HNTZ", Sticks(4)) = 0 Then
                 Message = Message + "範囲KBが、H,T,N,Z に設定されていない。 範KB=" & Sticks(4) & " / " & vbCrLf
             End If
 
@@ -101,7 +101,7 @@ Partial Public Class V2JEHCTest1
                 Message = Message + "設定範囲が、設定されていない。  / " & vbCrLf
             End If
 
-            If Sticks(8) = "" Or InStr(1, "ASMR", Sticks(8)) = 0 Then
+            If Len(Sticks(8)) <> 1 Or InStr(1, "ASMR", Sticks(8)) = 0 Then
                 Message = Message + "Mtpが、A,S,M,R に設定されていない。 Mtp=" & Sticks(8) & " / " & vbCrLf
             End If
 

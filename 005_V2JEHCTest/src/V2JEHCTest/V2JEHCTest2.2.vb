@@ -16,10 +16,10 @@ Partial Public Class V2JEHCTest2
         If RCPIFMTDataTable.Rows.Count > 0 Then
             For Each R In RCPIFMTDataTable.Rows
                 RwNo = RCPIFMTDataTable.Rows.IndexOf(R) + 1
-                ' InStr returns 1 when the searched text is empty, so the blank check is needed to
-                ' reject an empty maker code. A valid code must appear in this space-separated
-                ' list.
-                If R.Item(0) = "" Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", R.Item(0)) = 0 Then
+                ' InStr returns 1 when the searched text is empty, and finds a single letter too, so
+                ' the length check is needed to reject such a maker code. A valid code must appear
+                ' in this space-separated list.
+                If Len(R.Item(0)) <> 2 Or InStr(1, "AG AH CC CK DK FD FJ FK HA HD HZ MT MZ NC NK NS NW PS SA SF SW TN WS ZZ ", R.Item(0)) = 0 Then
                     ErrString += "メーカーが、正しく設定されていない。 メーカー=" & R.Item(0) & " / "
                 End If
                 If Trim(R.Item(1)) = "" Then
@@ -30,10 +30,9 @@ Partial Public Class V2JEHCTest2
                 End If
                 If Trim(R.Item(3)) = "" Then
                     ErrString += "サブが、設定されていない。  / "
-                End If
-                ' Sub numbers must run 1, 2, 3 and so on. After a gap, counting restarts from the
-                ' value found. For example, subs 1, 2, 5, 6 report "3～5" once, then expect 6.
-                If Int(R.Item(3)) = TotalSubNo Then
+                    ' Sub numbers must run 1, 2, 3 and so on. After a gap, counting restarts from the
+                    ' value found. For example, subs 1, 2, 5, 6 report "3～5" once, then expect 6.
+                ElseIf Int(R.Item(3)) = TotalSubNo Then
                     TotalSubNo += 1
                 Else
                     ErrString += "サブが、連続していない。　サブ＝" & TotalSubNo & "～" & Int(R.Item(3)) & "/ " & vbCrLf
@@ -89,15 +88,15 @@ Partial Public Class V2JEHCTest2
                         ErrString += "日付の少数が０桁でない。少数=" & R.Item(7) & " / "
                     End If
                 End If
-                ' The blank check is needed for the same InStr reason: an empty attribute would
-                ' otherwise pass.
-                If R.Item(8) = "" Or InStr(1, "TMAOWSNRDFI", R.Item(8)) = 0 Then
+                ' The length check is needed for the same InStr reason: an empty attribute, or two
+                ' adjacent letters, would otherwise pass.
+                If Len(R.Item(8)) <> 1 Or InStr(1, "TMAOWSNRDFI", R.Item(8)) = 0 Then
                     ErrString += "属性が、正しく設定されていない。 属性=" & R.Item(8) & " / "
                 End If
-                If R.Item(9) = "" Or InStr(1, "01234567", R.Item(9)) = 0 Then
+                If Len(R.Item(9)) <> 1 Or InStr(1, "01234567", R.Item(9)) = 0 Then
                     ErrString += "表示Lvが、0,1,2,3,4,5,6,7 に設定されていない。 Lv=" & R.Item(9) & " / "
                 End If
-                If R.Item(10) = "" Or InStr(1, "YN", R.Item(10)) = 0 Then
+                If Len(R.Item(10)) <> 1 Or InStr(1, "YN", R.Item(10)) = 0 Then
                     ErrString += "変更FGが、Y/N に設定されていない。 FG=" & R.Item(10) & " / "
                 End If
                 If Trim(R.Item(11)) = "" Then
@@ -106,7 +105,7 @@ Partial Public Class V2JEHCTest2
                 If Trim(R.Item(12)) = "" Then
                     ErrString += "正式名称が、設定されていない。  / "
                 End If
-                If R.Item(13) = "" Or InStr(1, "012345678", R.Item(13)) = 0 Then
+                If Len(R.Item(13)) <> 1 Or InStr(1, "012345678", R.Item(13)) = 0 Then
                     ErrString += "RCPKBが、0,1,2,3,4,5,6,7,8 に設定されていない。 KB=" & R.Item(13) & " / "
                 End If
                 ' Only the last row may have END=Y. Every other row must have N.

@@ -51,8 +51,8 @@ Partial Public Class V2JEHCTest2
                 If SCMode > RCPIDataTable.Rows.Count Then
                     MstEr = MstEr + "サブNo.（" + CStr(SCMode) + "）が、サブNo.に存在しない。  / "
                 End If
-                ' Any substring of "FN" passes, so a single F or N is accepted.
-                If "FN".IndexOf(DeDS1(1)) < 0 Then
+                ' Only a single F or N passes; IndexOf would find "" or "FN" too.
+                If Len(DeDS1(1)) <> 1 Or "FN".IndexOf(DeDS1(1)) < 0 Then
                     MstEr = MstEr + ("検索KBが、正しく設定されていない。　更新KB=" & DeDS1(1) & " / ")
                 End If
                 '<++ 2012.07.06
@@ -99,6 +99,8 @@ Partial Public Class V2JEHCTest2
                     ' ParaPos starts at 2 and is raised before use, so the n-th format row reads
                     ' data column n+2. For example, the 3rd format row reads column 5.
                     For Each SRFRow As DataRow In RCPDFMTDataTable.Rows
+                        ' A sub No. with no index row, reported above, has no values to check.
+                        If SCMode > RCPIDataTable.Rows.Count Then Exit For
 
                         ParaPos = ParaPos + 1
                         SASetA = Trim(DeDS1(ParaPos)) ' 変数内容
@@ -210,7 +212,9 @@ Partial Public Class V2JEHCTest2
                 RecvText.Text = RecvText.Text + "【RCV-RRD】：チェックＯＫ！" + vbCrLf
                 scrolltext(RecvText)
             End If
-
+        Else
+            ' Without both tables there is nothing to check but what is not loaded.
+            RecvText.Text = RecvText.Text + "【RCV-RRD】：" + MstEr + vbCrLf
         End If
 
         '****************************************************
@@ -261,7 +265,9 @@ Partial Public Class V2JEHCTest2
 
             Case "I" ' 整数値
 
+                VType = 1
                 NNNValue = Convert.ToInt32(Value)
+                HNNNValue = Convert.ToInt32(SASetA)
 
             Case "S"  ' 少数値
 
@@ -271,19 +277,20 @@ Partial Public Class V2JEHCTest2
                     ' which are cut before parsing. Only the reference is scaled: reference digits
                     ' 150 with Ssu 1 become 15.
                     If MidB(Value, 1, 1) = ":" Then
-                        NNNValue = Convert.ToDouble(MidB(Value, 2, SLen - 2))
+                        NNNValue = Convert.ToDouble(MidB(Value, 2, SLen - 3))
                     Else
                         NNNValue = Convert.ToDouble(MidB(Value, 1, SLen - 2))
                     End If
 
                     If MidB(SASetA, 1, 1) = ":" Then
-                        HNNNValue = Convert.ToDouble(MidB(SASetA, 2, HLen - 2)) / (10 ^ Ssu)
+                        HNNNValue = Convert.ToDouble(MidB(SASetA, 2, HLen - 3)) / (10 ^ Ssu)
                     Else
                         HNNNValue = Convert.ToDouble(MidB(SASetA, 1, HLen - 2)) / (10 ^ Ssu)
                     End If
                 Catch ex As Exception
-                    NNNValue = 0
-                    HNNNValue = 0
+                    ' A value that is no number can be neither found nor compared.
+                    ErrTXT = ErrTXT + "変数（" + SAHensu + "）の設定値（" + Value + "）か設定範囲(" + SASetA + ")が数値でない。 / " + vbCrLf
+                    Exit Sub
                 End Try
 
             Case "N"
@@ -293,8 +300,8 @@ Partial Public Class V2JEHCTest2
                     NNNValue = Convert.ToDouble(MidB(Value, 1, SLen - 2))
                     HNNNValue = Convert.ToDouble(MidB(SASetA, 1, HLen - 2)) / (10 ^ Ssu)
                 Catch ex As Exception
-
-                    NNNValue = 0
+                    ErrTXT = ErrTXT + "変数（" + SAHensu + "）の設定値（" + Value + "）か設定範囲(" + SASetA + ")が数値でない。 / " + vbCrLf
+                    Exit Sub
                 End Try
 
             Case "T"
@@ -438,7 +445,7 @@ Partial Public Class V2JEHCTest2
                     End If
                 End If
                 If MidB(DVal, 1, 1) = ":" Then
-                    NNNValue = Convert.ToDouble(MidB(DVal, 2, SLen - 2))
+                    NNNValue = Convert.ToDouble(MidB(DVal, 2, SLen - 3))
                 Else
                     NNNValue = Convert.ToDouble(MidB(DVal, 1, SLen - 2))
                 End If
@@ -518,7 +525,7 @@ Partial Public Class V2JEHCTest2
                     DVal2 = Space(DLen)
                 Else
                     If SLen <= 10 Then
-                        DVal = Mid("000000" + DVal, SLen + 1, 10)
+                        DVal = Mid("0000000000" + DVal, SLen + 1, 10)
                         DVal2 = MidB(DVal, 1, 4) + MidB(DVal, 6, 2) + MidB(DVal, 9, 2)
                     End If
                 End If

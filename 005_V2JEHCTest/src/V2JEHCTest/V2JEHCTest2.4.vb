@@ -188,7 +188,7 @@ Partial Public Class V2JEHCTest2
                     bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index + ix2)
                 Next
 
-                PlcGetData = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1).Trim
+                PlcGetData = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
                 PlcSetData = ""
                 ' RCPI formats the field by the column's attribute and returns the text through
                 ' its ByRef parameter. It also records the column's alignment in IColumnStyle.
@@ -251,7 +251,7 @@ Partial Public Class V2JEHCTest2
                     bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index + ix2)
                 Next
 
-                PlcGetData = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1).Trim
+                PlcGetData = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
                 PlcSetData = ""
                 RCPD(ix, PlcGetData, PlcSetData)
 
@@ -287,10 +287,9 @@ Partial Public Class V2JEHCTest2
         If StrData.Trim <> "" Then
             If Atr = "I" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                ' Convert.ToInt16 throws FormatException on non-digits and OverflowException
-                ' outside -32768 to 32767. Neither this method nor RRDRecv catches them, so one
-                ' bad field ends the whole receive call.
-                RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPDTableLength(I)).Trim))
+                ' Convert.ToInt32 throws FormatException on non-digits. Neither this method nor
+                ' RRDRecv catches it, so one bad field ends the whole receive call.
+                RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPDTableLength(I)).Trim))
             ElseIf Atr = "S" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
                 If MidB(StrData, 1, 1) = "-" Then
@@ -303,29 +302,28 @@ Partial Public Class V2JEHCTest2
                 If RCPDTableSSU(I) = "0" Then
                     ' The sign is read from the first byte and the digits start at the second, so
                     ' the integer part is length - 3 bytes. With length 8 that reads bytes 2 to 6.
-                    ' The caller has already trimmed the text, so these offsets count from the
-                    ' first non-blank character.
-                    RetData = (SignStr & CStr(Convert.ToInt16(MidB(StrData, 2, RCPDTableLength(I) - 3).Trim))).Trim
+                    ' The caller passes the field untrimmed, so these offsets count from its start.
+                    RetData = (SignStr & CStr(Convert.ToInt32(MidB(StrData, 2, RCPDTableLength(I) - 3).Trim))).Trim
                     If StrData.Length > RCPDTableLength(I) - 2 Then
                         RetData &= StrData.Substring(RCPDTableLength(I) - 2).Trim
                     End If
                 Else
                     ' With length 10 and two fractional digits, the integer part is bytes 2 to 6
                     ' and the fraction is Substring(6), so the two parts sit back to back.
-                    RetData = (SignStr & CStr(Convert.ToInt16(MidB(StrData, 2, RCPDTableLength(I) - RCPDTableSSU(I) - 3).Trim))).Trim & "." & StrData.Substring(RCPDTableLength(I) - RCPDTableSSU(I) - 2).Trim
+                    RetData = (SignStr & CStr(Convert.ToInt32(MidB(StrData, 2, RCPDTableLength(I) - RCPDTableSSU(I) - 3).Trim))).Trim & "." & StrData.Substring(RCPDTableLength(I) - RCPDTableSSU(I) - 2).Trim
                 End If
             ElseIf Atr = "N" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
                 If RCPDTableSSU(I) = "0" Then
-                    RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPDTableLength(I) - 2).Trim))
+                    RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPDTableLength(I) - 2).Trim))
                     If StrData.Length > RCPDTableLength(I) - 2 Then
                         RetData &= StrData.Substring(RCPDTableLength(I) - 2).Trim
                     End If
                 Else
                     ' This layout has no sign byte. With length 10 and two fractional digits, the
-                    ' integer part is bytes 1 to 6 and the fraction is Substring(7), so the
-                    ' character at index 6 is not shown.
-                    RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPDTableLength(I) - RCPDTableSSU(I) - 2).Trim)) & "." & StrData.Substring(RCPDTableLength(I) - RCPDTableSSU(I) - 1).Trim
+                    ' integer part is bytes 1 to 6 and the fraction is Substring(6), so the two
+                    ' parts sit back to back.
+                    RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPDTableLength(I) - RCPDTableSSU(I) - 2).Trim)) & "." & StrData.Substring(RCPDTableLength(I) - RCPDTableSSU(I) - 2).Trim
                 End If
             ElseIf Atr = "A" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
@@ -379,7 +377,7 @@ Partial Public Class V2JEHCTest2
         If StrData.Trim <> "" Then
             If Atr = "I" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPITableLength(I)).Trim))
+                RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPITableLength(I)).Trim))
             ElseIf Atr = "S" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
                 If MidB(StrData, 1, 1) = "-" Then
@@ -388,22 +386,22 @@ Partial Public Class V2JEHCTest2
                     SignStr = ""
                 End If
                 If RCPITableSSU(I) = "0" Then
-                    RetData = (SignStr & CStr(Convert.ToInt16(MidB(StrData, 2, RCPITableLength(I) - 3).Trim))).Trim
+                    RetData = (SignStr & CStr(Convert.ToInt32(MidB(StrData, 2, RCPITableLength(I) - 3).Trim))).Trim
                     If StrData.Length > RCPITableLength(I) - 2 Then
                         RetData &= StrData.Substring(RCPITableLength(I) - 2).Trim
                     End If
                 Else
-                    RetData = (SignStr & CStr(Convert.ToInt16(MidB(StrData, 2, RCPITableLength(I) - RCPITableSSU(I) - 3).Trim))).Trim & "." & StrData.Substring(RCPITableLength(I) - RCPITableSSU(I) - 2).Trim
+                    RetData = (SignStr & CStr(Convert.ToInt32(MidB(StrData, 2, RCPITableLength(I) - RCPITableSSU(I) - 3).Trim))).Trim & "." & StrData.Substring(RCPITableLength(I) - RCPITableSSU(I) - 2).Trim
                 End If
             ElseIf Atr = "N" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
                 If RCPITableSSU(I) = "0" Then
-                    RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPITableLength(I) - 2).Trim))
+                    RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPITableLength(I) - 2).Trim))
                     If StrData.Length > RCPITableLength(I) - 2 Then
                         RetData &= StrData.Substring(RCPITableLength(I) - 2).Trim
                     End If
                 Else
-                    RetData = CStr(Convert.ToInt16(MidB(StrData, 1, RCPITableLength(I) - RCPITableSSU(I) - 2).Trim)) & "." & StrData.Substring(RCPITableLength(I) - RCPITableSSU(I) - 1).Trim
+                    RetData = CStr(Convert.ToInt32(MidB(StrData, 1, RCPITableLength(I) - RCPITableSSU(I) - 2).Trim)) & "." & StrData.Substring(RCPITableLength(I) - RCPITableSSU(I) - 2).Trim
                 End If
             ElseIf Atr = "A" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
@@ -428,9 +426,9 @@ Partial Public Class V2JEHCTest2
                 RetData = TimerSelect("D", Convert.ToString(StrData))
             ElseIf Atr = "F" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                ' Unlike in RCPD, "F" here is treated as plain text and passed without Trim,
-                ' rather than sent to TimerSelect.
-                RetData = ElseSelect(Convert.ToString(StrData))
+                ' Unlike in RCPD, "F" here is treated as plain text rather than sent to
+                ' TimerSelect.
+                RetData = ElseSelect(Convert.ToString(StrData.Trim))
             Else
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
                 RetData = ElseSelect(Convert.ToString(StrData.Trim))

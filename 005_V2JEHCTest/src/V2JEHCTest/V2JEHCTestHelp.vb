@@ -32,7 +32,7 @@ Public Class V2JEHCTestHelp
                 ' carriage return plus line feed. Each topic is its own literal, and the maker
                 ' code list is repeated in RFD, RFS, RE, RFRI and RFRD, so a change to that list
                 ' must be made in each of them.
-                HelpText.Text = "設定フォーマット(RFS)のチェック" & vbCrLf & _
+                HelpText.Text = "測定フォーマット(RFD)のチェック" & vbCrLf & _
                                  "①メーカーチェック：'AG AH CC CK DK FD FJ FK HA HD HZ MT'" & vbCrLf & _
                                  "                    'MZ NC NK NS NW PS SA SF SW TN WS ZZ'" & vbCrLf & _
                                  "②機器分類のブランクチェック" & vbCrLf & _
@@ -141,7 +141,7 @@ Public Class V2JEHCTestHelp
             Case "RFRD"
                 PictureBox1.Visible = False
                 ' Circled digits stop at ⑳, so items 21 to 23 use plain digits.
-                HelpText.Text = "RCP-インデックス・フォーマット（RFRI）のチェック" & vbCrLf & _
+                HelpText.Text = "RCP-データー・フォーマット（RFRD）のチェック" & vbCrLf & _
                                 "①メーカーチェック：'AG AH CC CK DK FD FJ FK HA HD HZ MT'" & vbCrLf & _
                                 "                    'MZ NC NK NS NW PS SA SF SW TN WS ZZ'" & vbCrLf & _
                                 "②機器分類のブランクチェック" & vbCrLf & _
