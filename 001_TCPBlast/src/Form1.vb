@@ -327,8 +327,9 @@ Public Class Form1
     Dim RT As String = ""
     Dim ix As Integer
 
-    For ix = 0 To Math.Min(6, System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList.Length - 1)
-      RT = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList(ix).ToString()
+    Dim AddressList() As System.Net.IPAddress = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList
+    For ix = 0 To Math.Min(6, AddressList.Length - 1)
+      RT = AddressList(ix).ToString()
       If Len(RT) < 16 AndAlso InStr(RT, ":") = 0 Then
         Exit For
       End If

@@ -360,8 +360,9 @@ Public Class Form1
         ' A dotted IPv4 address is at most 15 characters and IPv6 text holds colons, so the first
         ' entry under 16 characters without a colon is shown. Only the first seven entries are
         ' checked; if none is an IPv4 address, the last one read is shown.
-        For i As Integer = 0 To Math.Min(6, System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList.Length - 1)
-            RR = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList(i).ToString()
+        Dim AddressList() As System.Net.IPAddress = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList
+        For i As Integer = 0 To Math.Min(6, AddressList.Length - 1)
+            RR = AddressList(i).ToString()
             If Len(RR) < 16 AndAlso InStr(RR, ":") = 0 Then Exit For
         Next
         IPadd.Text = RR

@@ -208,10 +208,11 @@ Public Class Form1
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ip As String = ""
-        For i As Integer = 0 To Math.Min(6, Dns.GetHostEntry(Dns.GetHostName).AddressList.Length - 1)
+        Dim AddressList() As IPAddress = Dns.GetHostEntry(Dns.GetHostName).AddressList
+        For i As Integer = 0 To Math.Min(6, AddressList.Length - 1)
             ' A dotted IPv4 address is at most 15 characters and holds no colon, so this takes the
             ' first one and passes over IPv6 entries.
-            ip = Dns.GetHostEntry(Dns.GetHostName).AddressList(i).ToString
+            ip = AddressList(i).ToString
             If Len(ip) < 16 AndAlso InStr(ip, ":") = 0 Then
                 Exit For
             End If

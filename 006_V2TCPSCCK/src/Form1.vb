@@ -1337,8 +1337,9 @@ Public Class Form1
 
         ' 自分に割り当てられているすべてのIPアドレスを取得し、
         ' リモート接続用のIPアドレスを探す
-        For i As Integer = 0 To Math.Min(6, Dns.GetHostEntry(Dns.GetHostName()).AddressList.Length - 1)
-            myIP = Dns.GetHostEntry(Dns.GetHostName()).AddressList(i).ToString()
+        Dim AddressList() As IPAddress = Dns.GetHostEntry(Dns.GetHostName()).AddressList
+        For i As Integer = 0 To Math.Min(6, AddressList.Length - 1)
+            myIP = AddressList(i).ToString()
 
             ' IPv6のアドレスを省く
             If Len(myIP) < 16 AndAlso InStr(myIP, ":") = 0 Then

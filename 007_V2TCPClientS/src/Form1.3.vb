@@ -52,12 +52,12 @@ Partial Public Class Form1
         ' IPv4 addresses are tried before IPv6 ones. A dotted IPv4 string is at most 15
         ' characters, and IPv6 strings hold colons. Indices 0 through 6, as far as the list goes,
         ' are tried. If none is an IPv4 address, the last one read is kept.
+        Dim AddressList() As System.Net.IPAddress = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList
         Do
-            ' The host entry is resolved again on every pass of the loop.
-            MyHostName = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList(i).ToString
+            MyHostName = AddressList(i).ToString
             If Len(MyHostName) < 16 AndAlso InStr(MyHostName, ":") = 0 Then Exit Do
             i = i + 1
-        Loop Until i > 6 OrElse i >= System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList.Length
+        Loop Until i > 6 OrElse i >= AddressList.Length
         IPAddBox.Text = bytMid(MyHostName, 1, InStrRev(MyHostName, ".")) & "xxx"
 
         ' Change(-1, -1) leaves the timer created but stopped. ThTimerRcv_Tick runs only after another
