@@ -959,7 +959,7 @@ Public Class Form1
                                             bytMid(Me.FTPUSIDBox.Text & Space(10), 1, 10) & _
                                             bytMid(Me.FTPPWBox.Text & Space(10), 1, 10) & _
                                             bytMid(Me.FTPPasBox2.Text & Space(20), 1, 20) & _
-                                            bytMid("0000" & Me.Waittime.Text.ToString, 4 + Me.Waittime.Text.Length - 3, 4)
+                                            bytMid("0000" & Me.Waittime.Text, 4 + Me.Waittime.Text.Length - 3, 4)
 
                                         Call Send()
 
