@@ -1136,7 +1136,7 @@ Public Class Form1
                                 End Select
 
                                 If PosX = 3 Then
-                                    'Case "RS    "
+                                    'Case "RD    "
                                     Cnt(3) = Cnt(3) + 1
                                     If Cnt(3) > CntDMax Then
                                         Cnt(3) = 0
