@@ -117,7 +117,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CmdRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRFS.Click
+    Private Sub CmdRFS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRFS.Click
 
         intPortNo = PortBox.Text
         SendText = BoxRFS.Text

@@ -365,7 +365,7 @@ Loop1:
 	''' Handles TextChanged, so the checks run on every edit and message boxes appear while fewer
 	''' than 4 characters are typed.
 	''' </summary>
-	Private Sub kno_Validating(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KNO.TextChanged
+	Private Sub KNO_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KNO.TextChanged
 
 		' Counts characters, while the message shows the Shift_JIS byte count, which is larger for
 		' full-width input.
