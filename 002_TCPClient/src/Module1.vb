@@ -12,7 +12,7 @@ Module Module1
     Public Function bytRight(ByVal buf As String, ByVal L As Integer) As String
         Dim b As Byte() = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(buf)
         ' Takes the last L bytes: with 10 bytes and L = 4, decoding starts at offset 6.
-        Return System.Text.Encoding.GetEncoding("Shift_JIS").GetString(b, CInt(CDbl(bytLen(buf)) - L), L)
+        Return System.Text.Encoding.GetEncoding("Shift_JIS").GetString(b, CInt(bytLen(buf) - L), L)
     End Function
     Public Function bytLen(ByVal buf As String) As String
         ' Full-width characters count as two Shift_JIS bytes.
