@@ -205,16 +205,13 @@ Public Class Form1
     Dim bytReceived(255) As Byte
     Dim strReceived As String = Nothing
 
-    Dim sendMSG As String
     Dim sendData() As Byte
     Dim KSM As String
     Dim IDX As Integer
     ' Last row index for each query kind, indexed the same way as KS. RE sends rows 0 to 14 (15
     ' rows), RFD sends 0 to 25, and RFS sends 0 to 6. Kinds with 0 send a single row. Index 3 is
-    ' handled separately above.
+    ' handled separately below.
     Dim CntMAX() As Integer = {0, 14, 25, 0, 6, 0, 0, 0}
-
-    sendMSG = ""
 
     With objTcpListener
 
@@ -262,19 +259,19 @@ Public Class Form1
 
                 ' Every reply row starts with "A" and part of the request, followed by the canned
                 ' row.
-                Dim sendMSG2 As String = "A" & bytMid(strReceived, 2, bytLen(strReceived) - 1) & RT
+                Dim sendMSG As String = "A" & bytMid(strReceived, 2, bytLen(strReceived) - 1) & RT
 
-                TextBox2.Text = TextBox2.Text & Cnt(IDX) & ":" & sendMSG2 & vbNewLine
+                TextBox2.Text = TextBox2.Text & Cnt(IDX) & ":" & sendMSG & vbNewLine
 
                 ' WK stores the reply text from its 11th character on as the new machine record,
                 ' so later RK requests return it and KisChg shows its fields. DT(6)(0) is empty,
                 ' so that text comes from the request alone.
                 If KSM = "WK    " Then
-                  DT(0)(0) = Mid(sendMSG2, 11)
+                  DT(0)(0) = Mid(sendMSG, 11)
                   KisChg()
                 End If
 
-                sendData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(sendMSG2)
+                sendData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(sendMSG)
                 objNetworkStream.Write(sendData, 0, sendData.Length)
 
                 ' RD sends exactly one row per request and then advances the shared cursor. For
