@@ -60,10 +60,10 @@ Partial Public Class Form1
         Loop Until i > 6 OrElse i >= AddressList.Length
         IPAddBox.Text = bytMid(MyHostName, 1, InStrRev(MyHostName, ".")) & "xxx"
 
-        ' Change(-1, -1) leaves the timer created but stopped. ThTimerRcv_Tick runs only after another
+        ' Infinite for both times leaves the timer created but stopped. ThTimerRcv_Tick runs only after another
         ' Change call starts it.
         ThTimer = New System.Threading.Timer(AddressOf ThTimerRcv_Tick)
-        ThTimer.Change(-1, -1)
+        ThTimer.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
         ' Autoscaling runs before Load and scales what the Resize handler set while it ran, so the
         ' log box is laid out again at the final scale.
         Form1_Resize(Me, EventArgs.Empty)
