@@ -271,7 +271,7 @@ Loop1:
 									Case "AN    "		   ' DIAGNOSTIC COMMUNICATION
 										ResBase = 64
 									Case Else
-										MsgBox("標準通信仕様" & Microsoft.VisualBasic.ChrW(&H3000) & "以外の伝文を受信しました。" & strCode)
+										MsgBox("標準通信仕様　以外の伝文を受信しました。" & strCode)
 										Exit Do
 								End Select
 								' A "Y" flag ends the exchange; with "N" the consumed bytes are
@@ -370,7 +370,7 @@ Loop1:
 		' Counts characters, while the message shows the Shift_JIS byte count, which is larger for
 		' full-width input.
 		If Len(KNO.Text) <> 4 Then
-			MsgBox("機器No.の桁数が正しくない。（" & bytLen(KNO.Text) & "桁 " & Microsoft.VisualBasic.ChrW(&H21D2) & " 4 桁）")
+			MsgBox("機器No.の桁数が正しくない。（" & bytLen(KNO.Text) & "桁 ⇒ 4 桁）")
 		ElseIf IsNumeric(KNO.Text) = False Then
 			MsgBox("機器No.に数値以外が入力されています。")
 		Else
