@@ -224,7 +224,7 @@ Public Class Form1
         Dim bytRcvDt As Byte() = New Byte(2048) {}
         Dim bytSndDt As Byte()
         Dim strMsg As String = Nothing
-        Dim Key As String
+        Dim strRec As String
         Dim Cmd As String
         Dim intMsgLen As Integer
         ' Each entry is the last row index of the matching DT list, in KS order: 22 for the 23
@@ -234,8 +234,8 @@ Public Class Form1
         ' DT(3) holds 72 status rows, so 71 is its last index. Cnt(3) runs from 0 to 71 and then
         ' wraps to 0. Adding or removing status rows means changing this number, or the lookup
         ' into DT(3) goes out of range or never reaches some rows.
-        Dim intTMR As Integer = 71
-        Key = ""
+        Dim CntDMAX As Integer = 71
+        strRec = ""
         With objTcpListener
             ' Checking Pending keeps AcceptTcpClient from blocking the UI thread when no client is
             ' waiting. At most one connection is served per tick.
@@ -272,24 +272,24 @@ Public Class Form1
                                 Cnt(1) = 0
                                 Cnt(2) = 0
                                 Cnt(4) = 0
-                                Dim CCC As Integer = Array.IndexOf(KS, Cmd)
+                                Dim IDX As Integer = Array.IndexOf(KS, Cmd)
                                 '存在しなければ「-1」が返される
-                                If CCC >= 0 Then
+                                If IDX >= 0 Then
                                     Do
                                         ' For RK, RS, WK and WS this is always row 0.
-                                        Key = DT(CCC)(Cnt(CCC))
+                                        strRec = DT(IDX)(Cnt(IDX))
                                         ' The reply is the request with its first character
                                         ' replaced by "A", followed by the selected record. For an
                                         ' RK request for unit 0001, the reply starts with "AK
                                         ' 0001".
-                                        Dim sndmsg As String = "A" & bytMid(strMsg, 2, bytLen(strMsg) - 1) & Key
+                                        Dim sndmsg As String = "A" & bytMid(strMsg, 2, bytLen(strMsg) - 1) & strRec
                                         ' The number shown is the row index before it is advanced.
-                                        TextBox2.AppendText(Cnt(CCC) & ":" & sndmsg & vbCr & vbCrLf)
+                                        TextBox2.AppendText(Cnt(IDX) & ":" & sndmsg & vbCr & vbCrLf)
                                         If Cmd = "WK    " Then
                                             ' Characters 1 to 10 of the reply are the reply mark,
                                             ' the rest of the six-character command and the
                                             ' four-character unit number. Whatever follows them
-                                            ' becomes the new device record. Key is the empty
+                                            ' becomes the new device record. strRec is the empty
                                             ' DT(6) row here, so nothing is appended. The rows of
                                             ' DT(1), DT(2) and DT(4) carry their own copy of the
                                             ' leading fields and are not changed by this.
@@ -304,13 +304,13 @@ Public Class Form1
                                         .Write(bytSndDt, 0, bytSndDt.Length)
                                         ' A status request always gets exactly one row and no
                                         ' sleep.
-                                        If CCC = 3 Then
+                                        If IDX = 3 Then
                                             Cnt(3) = Cnt(3) + 1
-                                            If Cnt(3) > intTMR Then Cnt(3) = 0
+                                            If Cnt(3) > CntDMAX Then Cnt(3) = 0
                                             Exit Do
                                         Else
-                                            If Cnt(CCC) < CntMax(CCC) Then
-                                                Cnt(CCC) = Cnt(CCC) + 1           ' カウントアップ
+                                            If Cnt(IDX) < CntMax(IDX) Then
+                                                Cnt(IDX) = Cnt(IDX) + 1           ' カウントアップ
                                                 ' The sleep runs on the UI thread and only between
                                                 ' records, never after the last one. With a 200 ms
                                                 ' wait, an RFD reply sleeps 34 times, about 34 × 201
