@@ -107,7 +107,7 @@ Public Class Form1
                     Dim MX() As Integer = {0, 7, 9, 0, 3, 0, 0, 0}
                     'クライアントの接続をチェックし、反応があったら処理を変える
                     Dim TK As String
-                    Dim ms As Integer = 28
+                    Dim CntDMAX As Integer = 28
                     ' One request is answered per accepted connection, then the client is closed.
                     While True
                         'データを受信する
@@ -153,11 +153,11 @@ Public Class Form1
                                         'データを送信する
                                         .Write(ioSendBuffer, 0, ioSendBuffer.Length)
                                         ' RD answers one reading per request and moves to the
-                                        ' next. With ms = 28 the index runs 0, 1, ... 28 (the last
+                                        ' next. With CntDMAX = 28 the index runs 0, 1, ... 28 (the last
                                         ' of the 29 rows) and then wraps to 0.
                                         If ix = 3 Then
                                             Cnt(3) = Cnt(3) + 1
-                                            If Cnt(3) > ms Then
+                                            If Cnt(3) > CntDMAX Then
                                                 Cnt(3) = 0
                                             End If
                                             Exit While
