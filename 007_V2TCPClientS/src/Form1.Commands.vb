@@ -2,10 +2,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim MyHostName As String
+        Dim MyIPAddress As String
         Dim i As Integer
 
-        MyHostName = ""
+        MyIPAddress = ""
 
         ' Each command is its name padded with spaces to six characters, then its parameters, e.g.
         ' "RK" + four spaces + "0001". Keep this width when editing the defaults.
@@ -54,11 +54,11 @@ Partial Public Class Form1
         ' are tried. If none is an IPv4 address, the last one read is kept.
         Dim AddressList() As System.Net.IPAddress = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList
         Do
-            MyHostName = AddressList(i).ToString
-            If Len(MyHostName) < 16 AndAlso InStr(MyHostName, ":") = 0 Then Exit Do
+            MyIPAddress = AddressList(i).ToString
+            If Len(MyIPAddress) < 16 AndAlso InStr(MyIPAddress, ":") = 0 Then Exit Do
             i = i + 1
         Loop Until i > 6 OrElse i >= AddressList.Length
-        IPAddBox.Text = bytMid(MyHostName, 1, InStrRev(MyHostName, ".")) & "xxx"
+        IPAddBox.Text = bytMid(MyIPAddress, 1, InStrRev(MyIPAddress, ".")) & "xxx"
 
         ' Infinite for both times leaves the timer created but stopped. ThTimerRcv_Tick runs only after another
         ' Change call starts it.
