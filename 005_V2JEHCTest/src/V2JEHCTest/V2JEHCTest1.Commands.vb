@@ -45,7 +45,7 @@ Partial Public Class V2JEHCTest1
             If Int(Sticks(0)) = k Then
                 k = k + 1
             Else
-                Message = Message + "サブが、連続していない。　サブ＝" & CStr(k) & "～" & Int(Sticks(0)) & "/ " & vbCrLf
+                Message = Message + "サブが、連続していない。　サブ＝" & k & "～" & Int(Sticks(0)) & "/ " & vbCrLf
                 k = Int(Sticks(0)) + 1
             End If
 

@@ -63,7 +63,7 @@ Partial Public Class V2JEHCTest1
     ''' Widths are kept as strings, so convert them before doing arithmetic. They add up to 91, for
     ''' example 3+6+3+2 for the first four fields.
     ''' </summary>
-    Dim FormatTableLength() As String = {CStr(3), CStr(6), CStr(3), CStr(2), CStr(6), CStr(3), CStr(3), CStr(1), CStr(1), CStr(1), CStr(2), CStr(20), CStr(2), CStr(2), CStr(1), CStr(4), CStr(30), CStr(1)}
+    Dim FormatTableLength() As String = {"3", "6", "3", "2", "6", "3", "3", "1", "1", "1", "2", "20", "2", "2", "1", "4", "30", "1"}
     Dim FormatDataTable As New DataTable
     Dim MonDataTable As New DataTable
     ''' <summary>
@@ -79,7 +79,7 @@ Partial Public Class V2JEHCTest1
     ''' <summary>
     ''' These widths add up to 80. The name field alone takes 40 of them.
     ''' </summary>
-    Dim ErrorTableLength() As String = {CStr(3), CStr(6), CStr(3), CStr(2), CStr(4), CStr(40), CStr(20), CStr(1), CStr(1)}
+    Dim ErrorTableLength() As String = {"3", "6", "3", "2", "4", "40", "20", "1", "1"}
     Dim ErrorDataTable As New DataTable
     ''' <summary>
     ''' Fourteen headers pair by index with the fourteen widths on the next line.
@@ -89,7 +89,7 @@ Partial Public Class V2JEHCTest1
     ''' These widths add up to 82. This layout differs from the format layout in the 連ｻﾌﾞ and 設Lv
     ''' fields.
     ''' </summary>
-    Dim SettingTableLength() As String = {CStr(3), CStr(6), CStr(3), CStr(2), CStr(6), CStr(3), CStr(3), CStr(1), CStr(1), CStr(2), CStr(1), CStr(20), CStr(30), CStr(1)}
+    Dim SettingTableLength() As String = {"3", "6", "3", "2", "6", "3", "3", "1", "1", "2", "1", "20", "30", "1"}
     Dim SettingDataTable As New DataTable
     ''' <summary>
     ''' Ten headers pair by index with the ten widths on the next line.
@@ -98,7 +98,7 @@ Partial Public Class V2JEHCTest1
     ''' <summary>
     ''' These widths add up to 53. The 設定値 field takes 30 of them.
     ''' </summary>
-    Dim SetAreaTableLength() As String = {CStr(4), CStr(6), CStr(1), CStr(3), CStr(1), CStr(3), CStr(30), CStr(3), CStr(1), CStr(1)}
+    Dim SetAreaTableLength() As String = {"4", "6", "1", "3", "1", "3", "30", "3", "1", "1"}
     Dim SetAreaDataTable As New DataTable
 
     Public Sub New()

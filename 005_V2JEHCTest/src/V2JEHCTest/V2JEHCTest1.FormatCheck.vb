@@ -48,7 +48,7 @@ Partial Public Class V2JEHCTest1
                 ElseIf Int(r.Item(3)) = SubNo Then
                     SubNo += 1
                 Else
-                    errormei += "サブが、連続していない。　サブ＝" & CStr(SubNo) & "～" & Int(r.Item(3)) & "/ " & vbCrLf
+                    errormei += "サブが、連続していない。　サブ＝" & SubNo & "～" & Int(r.Item(3)) & "/ " & vbCrLf
                     ' On a gap, resync to this row's value so one gap gives one error; e.g.
                     ' expected 3, got 5 reports "3～5" and then expects 6.
                     SubNo = Int(r.Item(3)) + 1

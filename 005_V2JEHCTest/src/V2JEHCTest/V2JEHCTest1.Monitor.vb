@@ -99,31 +99,31 @@ Partial Public Class V2JEHCTest1
 
                                 Case "A" '属性Aは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                                    Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                                    Str1 = ElseSelect(Data.Trim)
                                 Case "O" '属性Oは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                                    Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                                    Str1 = ElseSelect(Data.Trim)
                                 Case "W" '属性Wは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                                    Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                                    Str1 = ElseSelect(Data.Trim)
                                 Case "R" '属性Rは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                                    Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                                    Str1 = ElseSelect(Data.Trim)
                                 Case "T" '属性Tは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
                                     ' Timer attributes get the untrimmed field, unlike the other
                                     ' kinds.
-                                    Str1 = TimerSelect("T", Convert.ToString(Data))
+                                    Str1 = TimerSelect("T", Data)
                                 Case "M" '属性Mは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
-                                    Str1 = TimerSelect("M", Convert.ToString(Data))
+                                    Str1 = TimerSelect("M", Data)
                                 Case "D" '属性Dは
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
-                                    Str1 = TimerSelect("D", Convert.ToString(Data))
+                                    Str1 = TimerSelect("D", Data)
 
                                 Case Else
                                     ColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                                    Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                                    Str1 = ElseSelect(Data.Trim)
                                     ' MsgBox is modal, so the loop waits here for each unexpected
                                     ' attribute. "F", which Sett accepts, lands here.
                                     MsgBox("予期しない属性です。：" & dr(8) & " Data:" & Str1)
@@ -214,31 +214,31 @@ Partial Public Class V2JEHCTest1
 
                         Case "A" '属性Aは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                         Case "O" '属性Oは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                         Case "W" '属性Wは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                         Case "F" '属性Fは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                         Case "R" '属性Rは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                         Case "T" '属性Tは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
-                            Str1 = TimerSelect(dr(8), Convert.ToString(Data))
+                            Str1 = TimerSelect(dr(8), Data)
                         Case "M" '属性Mは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
-                            Str1 = TimerSelect(dr(8), Convert.ToString(Data))
+                            Str1 = TimerSelect(dr(8), Data)
                         Case "D" '属性Dは
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleRight
-                            Str1 = TimerSelect(dr(8), Convert.ToString(Data))
+                            Str1 = TimerSelect(dr(8), Data)
                         Case Else
                             sColumnStyle(i) = DataGridViewContentAlignment.MiddleLeft
-                            Str1 = ElseSelect(Convert.ToString(Data.Trim))
+                            Str1 = ElseSelect(Data.Trim)
                             MsgBox("予期しない属性です。：" & dr(8) & " Data:" & Str1)
                     End Select
                 Else

@@ -146,21 +146,21 @@ Partial Public Class V2JEHCTest1
                         End If
                         If sWord.Length > FcolumnByte.Item(6) - 2 Then sData += sWord.Substring(FcolumnByte.Item(6) - 2).Trim
                     ElseIf FcolumnByte.Item(8) = "A" Then
-                        sData = ElseSelect(Convert.ToString(sWord.Trim))
+                        sData = ElseSelect(sWord.Trim)
                     ElseIf FcolumnByte.Item(8) = "O" Then
-                        sData = ElseSelect(Convert.ToString(sWord.Trim))
+                        sData = ElseSelect(sWord.Trim)
                     ElseIf FcolumnByte.Item(8) = "W" Then
-                        sData = ElseSelect(Convert.ToString(sWord.Trim))
+                        sData = ElseSelect(sWord.Trim)
                     ElseIf FcolumnByte.Item(8) = "R" Then
-                        sData = ElseSelect(Convert.ToString(sWord.Trim))
+                        sData = ElseSelect(sWord.Trim)
                     ElseIf FcolumnByte.Item(8) = "T" Then
-                        sData = TimerSelect("T", Convert.ToString(sWord))
+                        sData = TimerSelect("T", sWord)
                     ElseIf FcolumnByte.Item(8) = "M" Then
-                        sData = TimerSelect("M", Convert.ToString(sWord))
+                        sData = TimerSelect("M", sWord)
                     ElseIf FcolumnByte.Item(8) = "D" Then
-                        sData = TimerSelect("D", Convert.ToString(sWord))
+                        sData = TimerSelect("D", sWord)
                     Else
-                        sData = ElseSelect(Convert.ToString(sWord.Trim))
+                        sData = ElseSelect(sWord.Trim)
                         MsgBox("予期しない属性です。：" & FcolumnByte.Item(8) & " Data:" & sData)
                     End If
                 Else

@@ -475,11 +475,10 @@ Namespace V2JEHCTest
                                             RecvEndFLG = True
 
                                             If gDriveMode = "RS    " Then
-                                                ' intDataLength.ToString - 1 is converted back to a
-                                                ' number, so this keeps intDataLength - 1 characters
-                                                ' from position 2. For example, 120 bytes keep 119
+                                                ' This keeps intDataLength - 1 characters from
+                                                ' position 2. For example, 120 bytes keep 119
                                                 ' characters after the "W".
-                                                BeginInvoke(WSTEXTDelegate, "W" & MidB(RecvSet(RecvdataSet), 2, CInt(intDataLength.ToString - 1)))
+                                                BeginInvoke(WSTEXTDelegate, "W" & MidB(RecvSet(RecvdataSet), 2, intDataLength - 1))
                                             End If
                                         End If
                                     Case "RAS   "
