@@ -254,9 +254,7 @@ Module Module1
         ' iStart is 1-based, so it is shifted to a 0-based byte index. GetString throws if iStart
         ' is below 1 or the range runs past the last byte. A range that cuts a two-byte character
         ' in half does not keep that character intact.
-        MidB = enc.GetString(sjisBytes, iStart - 1, iByteSize)
-
-        Return MidB
+        Return enc.GetString(sjisBytes, iStart - 1, iByteSize)
     End Function
 
     ''' <summary>

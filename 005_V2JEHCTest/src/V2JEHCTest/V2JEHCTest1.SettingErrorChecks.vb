@@ -75,8 +75,6 @@ Partial Public Class V2JEHCTest1
                     ' column 1 matches the variable.
                     idx = 0
                     For Each row2 As DataRow In SetAreaDataTable.Rows
-                        Dim idx2 As Integer = (SetAreaDataTable.Rows.IndexOf(row2) + 1)
-
                         If Trim(row2(1)) = kanren_sub Then
                             idx = 1
                             Exit For
@@ -146,7 +144,6 @@ Partial Public Class V2JEHCTest1
                             ' Only the first format row with a matching linked sub in column 3 is
                             ' compared, and the loop then exits.
                             For Each row2 As DataRow In FormatDataTable.Rows
-                                Dim idx2 As Integer = (FormatDataTable.Rows.IndexOf(row2) + 1)
                                 If Trim(row2(3)) = vbParam Then
                                     idx = 1 '存在
                                     '変数
