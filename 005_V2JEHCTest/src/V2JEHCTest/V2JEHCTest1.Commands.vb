@@ -22,7 +22,7 @@ Partial Public Class V2JEHCTest1
 
 
     Private Sub ChkBut4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBut4.Click
-        Dim Sticks As DataRow
+        Dim row As DataRow
         Dim RowCount As Integer
         Dim Message As String = Nothing
         Dim ErrCnt As Integer = 0
@@ -36,83 +36,83 @@ Partial Public Class V2JEHCTest1
             Exit Sub
         End If
 
-        For Each Sticks In SetAreaDataTable.Rows
-            RowCount = SetAreaDataTable.Rows.IndexOf(Sticks) + 1
+        For Each row In SetAreaDataTable.Rows
+            RowCount = SetAreaDataTable.Rows.IndexOf(row) + 1
 
             ' Sub numbers must run 1, 2, 3 in row order. After a gap the expected number restarts
             ' after the value found, so a gap is reported once, not on every later row. Rows 1, 2,
             ' 5, 6 give one message, "3～5".
-            If Int(Sticks(0)) = k Then
+            If Int(row(0)) = k Then
                 k = k + 1
             Else
-                Message = Message + "サブが、連続していない。　サブ＝" & k & "～" & Int(Sticks(0)) & "/ " & vbCrLf
-                k = Int(Sticks(0)) + 1
+                Message = Message + "サブが、連続していない。　サブ＝" & k & "～" & Int(row(0)) & "/ " & vbCrLf
+                k = Int(row(0)) + 1
             End If
 
-            If Trim(Sticks(1)) = "" Then
+            If Trim(row(1)) = "" Then
                 Message = Message + "変数が、設定されていない。/ " & vbCrLf
             End If
 
-            If Sticks(2) = "C" Then
-                If Trim(Sticks(5)) = "000" Or Trim(Sticks(5)) = "" Then
+            If row(2) = "C" Then
+                If Trim(row(5)) = "000" Or Trim(row(5)) = "" Then
                     Message = Message + "Key＝C(調理MD)なのに、No.が設定されていない。  / " & vbCrLf
                 Else
-                    KeyNo(StartAreaCnt) = Sticks(5)
+                    KeyNo(StartAreaCnt) = row(5)
                     StartAreaCnt = StartAreaCnt + 1
                 End If
 
-                If Trim(Sticks(4)) <> "T" Then
-                    Message = Message + "調理ﾓｰﾄﾞなのに、範囲KBが T に設定されていない。範囲kb= " & Sticks(4) & " / " & vbCrLf
+                If Trim(row(4)) <> "T" Then
+                    Message = Message + "調理ﾓｰﾄﾞなのに、範囲KBが T に設定されていない。範囲kb= " & row(4) & " / " & vbCrLf
                 End If
-            ElseIf Sticks(2) = "M" Then
+            ElseIf row(2) = "M" Then
                 ' Only C rows above this one have been put into KeyNo, so a multi key must refer
                 ' to a cooking mode defined on an earlier row.
-                If Trim(Sticks(3)) = "000" Or Trim(Sticks(3)) = "" Then
+                If Trim(row(3)) = "000" Or Trim(row(3)) = "" Then
                     Message = Message + "マルチキーなのに、調理Mが設定されていない。  / " & vbCrLf
                 End If
                 ' A match forces i3 to 999 so the check below can tell a found key from a loop
                 ' that ran to the end, however many C rows there are.
                 For i3 = 0 To StartAreaCnt
-                    If Sticks(3) = KeyNo(i3) Then
+                    If row(3) = KeyNo(i3) Then
                         i3 = 999
                         Exit For
                     End If
                 Next
                 If i3 <> 999 Then
-                    Message = Message + "マルチキーなのに、存在しない調理Mを指定している。:" & Sticks(3) & " / " & vbCrLf
+                    Message = Message + "マルチキーなのに、存在しない調理Mを指定している。:" & row(3) & " / " & vbCrLf
                 End If
-            ElseIf Sticks(2) = "S" Then
-                If Trim(Sticks(3)) <> "000" Then
-                    Message = Message + "シングルキーなのに、調理Mが設定されている。 調理M=" & Sticks(3) & " / " & vbCrLf
+            ElseIf row(2) = "S" Then
+                If Trim(row(3)) <> "000" Then
+                    Message = Message + "シングルキーなのに、調理Mが設定されている。 調理M=" & row(3) & " / " & vbCrLf
                 End If
             Else
-                Message = Message + "KEY区分が間違っている。KEY=" & Sticks(2) & " / " & vbCrLf
+                Message = Message + "KEY区分が間違っている。KEY=" & row(2) & " / " & vbCrLf
             End If
 
 
             ' The length test is needed because InStr with an empty search string returns 1, and
             ' finds two adjacent letters too, so such a value would otherwise pass.
-            If Len(Sticks(4)) <> 1 Or InStr(1, "HNTZ", Sticks(4)) = 0 Then
-                Message = Message + "範囲KBが、H,T,N,Z に設定されていない。 範KB=" & Sticks(4) & " / " & vbCrLf
+            If Len(row(4)) <> 1 Or InStr(1, "HNTZ", row(4)) = 0 Then
+                Message = Message + "範囲KBが、H,T,N,Z に設定されていない。 範KB=" & row(4) & " / " & vbCrLf
             End If
 
             ' Range kinds N and Z need no range value. H and T do.
-            If Trim(Sticks(6)) = "" And Sticks(4) <> "N" And Sticks(4) <> "Z" Then
+            If Trim(row(6)) = "" And row(4) <> "N" And row(4) <> "Z" Then
                 Message = Message + "設定範囲が、設定されていない。  / " & vbCrLf
             End If
 
-            If Len(Sticks(8)) <> 1 Or InStr(1, "ASMR", Sticks(8)) = 0 Then
-                Message = Message + "Mtpが、A,S,M,R に設定されていない。 Mtp=" & Sticks(8) & " / " & vbCrLf
+            If Len(row(8)) <> 1 Or InStr(1, "ASMR", row(8)) = 0 Then
+                Message = Message + "Mtpが、A,S,M,R に設定されていない。 Mtp=" & row(8) & " / " & vbCrLf
             End If
 
             ' Only the last row may carry END = Y. Every other row must carry N.
             If RowCount = SetAreaDataTable.Rows.Count Then
-                If Sticks(9) = "" Or Sticks(9) <> "Y" Then
-                    Message = Message + "ENDが、正しく設定されていない。 END=" & Sticks(9) & " / " & vbCrLf
+                If row(9) = "" Or row(9) <> "Y" Then
+                    Message = Message + "ENDが、正しく設定されていない。 END=" & row(9) & " / " & vbCrLf
                 End If
             Else
-                If Sticks(9) = "" Or Sticks(9) <> "N" Then
-                    Message = Message + "ENDが、正しく設定されていない。 END=" & Sticks(9) & " / " & vbCrLf
+                If row(9) = "" Or row(9) <> "N" Then
+                    Message = Message + "ENDが、正しく設定されていない。 END=" & row(9) & " / " & vbCrLf
                 End If
             End If
 
@@ -390,9 +390,9 @@ Partial Public Class V2JEHCTest1
         Sendchk(ErrFG)
         If ErrFG <> 0 Then Exit Sub
 
-        Dim Mod4dialog As New V2JEHCTest2(ComNo, IpaddrText, PortBox1.Text, PortBox2.Text, TimeoutText.Text, RCPTYP, Waitmsec)
-        Mod4dialog.Owner = Me
-        Mod4dialog.ShowDialog()
+        Dim Mod2dialog As New V2JEHCTest2(ComNo, IpaddrText, PortBox1.Text, PortBox2.Text, TimeoutText.Text, RCPTYP, Waitmsec)
+        Mod2dialog.Owner = Me
+        Mod2dialog.ShowDialog()
     End Sub
 
     Private Sub BtnMod3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMod3.Click
@@ -401,9 +401,9 @@ Partial Public Class V2JEHCTest1
         Sendchk(ErrFG)
         If ErrFG <> 0 Then Exit Sub
 
-        Dim Mod4dialog As New V2JEHCTest3(ComNo, IpaddrText, PortBox1.Text, PortBox3.Text, TimeoutText.Text, FTPusid, FTPpw, FTPpass, PCpass)
-        Mod4dialog.Owner = Me
-        Mod4dialog.ShowDialog()
+        Dim Mod3dialog As New V2JEHCTest3(ComNo, IpaddrText, PortBox1.Text, PortBox3.Text, TimeoutText.Text, FTPusid, FTPpw, FTPpass, PCpass)
+        Mod3dialog.Owner = Me
+        Mod3dialog.ShowDialog()
     End Sub
 
     Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click

@@ -17,7 +17,7 @@ Namespace V2JEHCTest
         Private Sub SendReceive()
             Dim stTime As Long
             Dim edTime As Long
-            Dim intStartFLG As Integer = 0
+            Dim intReadLength As Integer = 0
             Dim intDataLength As Integer = 0
             Dim RecvdataSet As String = ""
             Dim bytReceiveBufferTemp(0) As Byte                             ' バイトデータ構造バッファ
@@ -178,17 +178,17 @@ Namespace V2JEHCTest
                                 'データ到達時間
                                 BeginInvoke(RecvTimeTextboxDelegate, (Math.Floor((edTime - stTime) / 10 ^ 4 * 100) / 100).ToString)
                                 'データー受信
-                                intStartFLG = sockStream.Read(bytReceiveBuffer, 0, bytReceiveBuffer.Length)
+                                intReadLength = sockStream.Read(bytReceiveBuffer, 0, bytReceiveBuffer.Length)
 
                                 ' This grows the accumulator to exactly the total received and
                                 ' appends the new chunk after the earlier bytes. As a result, its
                                 ' Length always equals intDataLength, which the parsers rely on
                                 ' when they step through records.
-                                ReDim Preserve bytReceiveBufferTemp(intDataLength + intStartFLG - 1)
-                                For ri = intDataLength To intDataLength + intStartFLG - 1
+                                ReDim Preserve bytReceiveBufferTemp(intDataLength + intReadLength - 1)
+                                For ri = intDataLength To intDataLength + intReadLength - 1
                                     bytReceiveBufferTemp(ri) = bytReceiveBuffer(ri - intDataLength)
                                 Next ri
-                                intDataLength = intDataLength + intStartFLG
+                                intDataLength = intDataLength + intReadLength
                                 ' データー受信先頭
 
                                 Dim StCode As String
@@ -333,7 +333,7 @@ Namespace V2JEHCTest
                                             ' データー送信完了タイマスタート
                                             stTime = Now.Ticks
 
-                                            intStartFLG = 0
+                                            intReadLength = 0
                                             intDataLength = 0
                                             ' The accumulator's new size does not matter. The next
                                             ' ReDim Preserve resizes it to the bytes read, because
@@ -399,7 +399,7 @@ Namespace V2JEHCTest
                                             ' データー送信完了タイマスタート
                                             stTime = Now.Ticks
 
-                                            intStartFLG = 0
+                                            intReadLength = 0
                                             intDataLength = 0
                                             ' パケット到着日時リセット
                                             HaveData = False
@@ -415,7 +415,7 @@ Namespace V2JEHCTest
                                             ' データー送信完了タイマスタート
                                             stTime = Now.Ticks
 
-                                            intStartFLG = 0
+                                            intReadLength = 0
                                             intDataLength = 0
                                             ReDim bytReceiveBufferTemp(256)
                                             ReDim bytReceiveBuffer(7180)
@@ -435,7 +435,7 @@ Namespace V2JEHCTest
                                             ' データー送信完了タイマスタート
                                             stTime = Now.Ticks
 
-                                            intStartFLG = 0
+                                            intReadLength = 0
                                             intDataLength = 0
                                             ReDim bytReceiveBufferTemp(256)
                                             ReDim bytReceiveBuffer(7180)
@@ -490,7 +490,7 @@ Namespace V2JEHCTest
                                             ' データー送信完了タイマスタート
                                             stTime = Now.Ticks
 
-                                            intStartFLG = 0
+                                            intReadLength = 0
                                             intDataLength = 0
                                             ReDim bytReceiveBufferTemp(256)
                                             ReDim bytReceiveBuffer(7180)

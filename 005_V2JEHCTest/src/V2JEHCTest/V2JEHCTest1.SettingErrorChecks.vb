@@ -15,10 +15,10 @@ Partial Public Class V2JEHCTest1
         Dim idx As Integer
         Dim MSG As String
         Dim Err_Cnt As Integer
-        Dim vbParam As String
+        Dim kanren_sub As String
         Dim pos As Integer
         Dim sub_ As Integer
-        Dim kanren_sub As String
+        Dim hensu As String
 
         pos = 1
         MSG = ""
@@ -65,8 +65,8 @@ Partial Public Class V2JEHCTest1
                 End If
 
                 '変数が存在しない時
-                kanren_sub = Trim(row(4))
-                If kanren_sub = "" Then
+                hensu = Trim(row(4))
+                If hensu = "" Then
                     MSG = MSG & "変数が、設定されていない。  / " & vbCrLf
                 End If
                 '設定範囲マスタに存在しているか？
@@ -75,13 +75,13 @@ Partial Public Class V2JEHCTest1
                     ' column 1 matches the variable.
                     idx = 0
                     For Each row2 As DataRow In SetAreaDataTable.Rows
-                        If Trim(row2(1)) = kanren_sub Then
+                        If Trim(row2(1)) = hensu Then
                             idx = 1
                             Exit For
                         End If
                     Next
                     If idx = 0 Then
-                        MSG = MSG & "変数（" & kanren_sub & "）が、設定範囲データーに存在しない。 / " & vbCrLf
+                        MSG = MSG & "変数（" & hensu & "）が、設定範囲データーに存在しない。 / " & vbCrLf
                     End If
                 End If
 
@@ -131,50 +131,50 @@ Partial Public Class V2JEHCTest1
 
 
                 '連サブが存在しない時
-                vbParam = Trim(row(9))
+                kanren_sub = Trim(row(9))
                 ' A blank linked sub is reported, while "00" means the row has no measurement
                 ' format row and the lookup is skipped.
-                If vbParam = "" Then
+                If kanren_sub = "" Then
                     MSG = MSG & "連サブがない時は、'00'を設定する。  / " & vbCrLf
                 Else
-                    If vbParam <> "00" Then
+                    If kanren_sub <> "00" Then
                         If FormatDataTable.Rows.Count > 0 Then
                             'なし
                             idx = 0
                             ' Only the first format row with a matching linked sub in column 3 is
                             ' compared, and the loop then exits.
                             For Each row2 As DataRow In FormatDataTable.Rows
-                                If Trim(row2(3)) = vbParam Then
+                                If Trim(row2(3)) = kanren_sub Then
                                     idx = 1 '存在
                                     '変数
-                                    If kanren_sub <> Trim(row2(4)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）が、測定データーFMTと異なる。：" & Trim(row2(4)) & " / " & vbCrLf
+                                    If hensu <> Trim(row2(4)) Then
+                                        MSG = MSG & "変数名（" & hensu & "）が、測定データーFMTと異なる。：" & Trim(row2(4)) & " / " & vbCrLf
                                     End If
                                     '略名
                                     If Trim(row(11)) <> Trim(row2(11)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）の略名（" & Trim(row(11)) & "）が、測定データーFMTと異なる。：" & Trim(row2(11)) & " / " & vbCrLf
+                                        MSG = MSG & "変数名（" & hensu & "）の略名（" & Trim(row(11)) & "）が、測定データーFMTと異なる。：" & Trim(row2(11)) & " / " & vbCrLf
                                     End If
                                     '正式名称
                                     If Trim(row(12)) <> Trim(row2(16)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）の正式名称(" & Trim(row(12)) & "）が、測定データーFMTと異なる。：" & Trim(row2(16)) & " / " & vbCrLf
+                                        MSG = MSG & "変数名（" & hensu & "）の正式名称(" & Trim(row(12)) & "）が、測定データーFMTと異なる。：" & Trim(row2(16)) & " / " & vbCrLf
                                     End If
                                     '長さ
                                     If Trim(row(6)) <> Trim(row2(6)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）の長さ（" & Trim(row(6)) & "）が、測定データーFMTと異なる。：" & Trim(row2(6)) & " / " & vbCrLf
+                                        MSG = MSG & "変数名（" & hensu & "）の長さ（" & Trim(row(6)) & "）が、測定データーFMTと異なる。：" & Trim(row2(6)) & " / " & vbCrLf
                                     End If
                                     '小数
                                     If Trim(row(7)) <> Trim(row2(7)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）の小数（" & Trim(row(7)) & "）が、測定データーFMTと異なる。：" & Trim(row2(7)) & " / " & vbCrLf
+                                        MSG = MSG & "変数名（" & hensu & "）の小数（" & Trim(row(7)) & "）が、測定データーFMTと異なる。：" & Trim(row2(7)) & " / " & vbCrLf
                                     End If
                                     '属性
                                     If Trim(row(8)) <> Trim(row2(8)) Then
-                                        MSG = MSG & "変数名（" & kanren_sub & "）の属性（" & Trim(row(8)) & "）が、測定データーFMTと異なる。：" & Trim(row2(8)) & " / " & vbCrLf
+                                        MSG = MSG & "変数名（" & hensu & "）の属性（" & Trim(row(8)) & "）が、測定データーFMTと異なる。：" & Trim(row2(8)) & " / " & vbCrLf
                                     End If
                                     Exit For
                                 End If
                             Next
                             If idx = 0 Then
-                                MSG = MSG & "連番サブ（" & vbParam & "）が、測定データーFMTに存在しない。 / " & vbCrLf
+                                MSG = MSG & "連番サブ（" & kanren_sub & "）が、測定データーFMTに存在しない。 / " & vbCrLf
                             End If
                         End If
                     End If
