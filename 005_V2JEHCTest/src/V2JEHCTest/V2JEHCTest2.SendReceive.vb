@@ -1,7 +1,5 @@
 Option Explicit On
 Imports System.IO.Ports
-Imports WinV2JE.PortObservable.BlockSpi
-Imports V2JEHC_NET45X
 Imports Encoding = System.Text.Encoding
 
 Namespace V2JEHCTest
