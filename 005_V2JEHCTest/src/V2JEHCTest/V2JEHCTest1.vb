@@ -169,9 +169,6 @@ Partial Public Class V2JEHCTest1
 
     'Portテキストボックスに値を設定する為のデリゲート
 
-
-    Private Shared _form1Instance As V2JEHCTest1
-
     ''' <summary>
     ''' Windows Forms needs a single-threaded apartment; clipboard access and common dialogs such as
     ''' SaveFileDialog fail on an MTA thread.
