@@ -461,10 +461,10 @@ Partial Public Class V2JEHCTest2
                     ' This is a sign, then DLen-3 digits, then the suffix. For example, "1.5ab"
                     ' with DSsu 1 becomes 15, and with DLen 6 the digits start at 12-6+4=10,
                     ' giving "+015ab".
-                    DVal2 = "+" + MidB(TempVal.ToString(), HLen - DLen + 4, DLen - 3) + DNN
+                    DVal2 = "+" + MidB(TempVal, HLen - DLen + 4, DLen - 3) + DNN
                 Else
 
-                    DVal2 = "-" + MidB(TempVal.ToString(), HLen - DLen + 4, DLen - 3) + DNN
+                    DVal2 = "-" + MidB(TempVal, HLen - DLen + 4, DLen - 3) + DNN
                 End If
 
             Case "N"
@@ -487,7 +487,7 @@ Partial Public Class V2JEHCTest2
                 HLen = LenB(TempVal)
                 ' This has no sign, so DLen-2 digits are used. "1.5ab" with DSsu 1 and DLen 5
                 ' gives "015ab".
-                DVal2 = MidB(TempVal.ToString(), HLen - DLen + 3, DLen - 2) + DNN
+                DVal2 = MidB(TempVal, HLen - DLen + 3, DLen - 2) + DNN
 
             Case "T"
 

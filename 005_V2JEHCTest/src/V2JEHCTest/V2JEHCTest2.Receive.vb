@@ -82,8 +82,8 @@ Partial Public Class V2JEHCTest2
             For i1 As Integer = 0 To RCPIFMTTableHeader.Length - 1
                 ' The lengths are strings. "5" - 1 becomes 4 through late conversion, so ReDim
                 ' gives indices 0 to 4, which is five bytes.
-                ReDim bytReceiveBuffer1(CDbl(RCPIFMTTableLength(ix) - 1))
-                For ix2 = 0 To CDbl(RCPIFMTTableLength(ix) - 1)
+                ReDim bytReceiveBuffer1(RCPIFMTTableLength(ix) - 1)
+                For ix2 = 0 To RCPIFMTTableLength(ix) - 1
                     bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index3 + ix2)
                 Next
                 ' The grid gets the trimmed text. The log line below keeps the untrimmed text so
@@ -133,8 +133,8 @@ Partial Public Class V2JEHCTest2
             StringData1 = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
             ix = 0
             For i1 As Integer = 0 To RCPDFMTTableHeader.Length - 1
-                ReDim bytReceiveBuffer1(CDbl(RCPDFMTTableLength(ix) - 1))
-                For ix2 = 0 To CDbl(RCPDFMTTableLength(ix) - 1)
+                ReDim bytReceiveBuffer1(RCPDFMTTableLength(ix) - 1)
+                For ix2 = 0 To RCPDFMTTableLength(ix) - 1
                     bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index3 + ix2)
                 Next
                 RCPDFMTDataRow.Item(ix) = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1).Trim
@@ -327,31 +327,31 @@ Partial Public Class V2JEHCTest2
                 End If
             ElseIf Atr = "A" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "O" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "W" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "R" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "T" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("T", Convert.ToString(StrData))
+                RetData = TimerSelect("T", StrData)
             ElseIf Atr = "M" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("M", Convert.ToString(StrData))
+                RetData = TimerSelect("M", StrData)
             ElseIf Atr = "D" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("D", Convert.ToString(StrData))
+                RetData = TimerSelect("D", StrData)
             ElseIf Atr = "F" Then
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = TimerSelect("F", Convert.ToString(StrData))
+                RetData = TimerSelect("F", StrData)
             Else
                 DColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
                 ' MsgBox is modal and blocks the calling code until it is dismissed. The field is
                 ' still stored as plain text.
                 MsgBox("予期しない属性です。：" & Atr & " Data:" & RetData, MsgBoxStyle.OkOnly)
@@ -405,33 +405,33 @@ Partial Public Class V2JEHCTest2
                 End If
             ElseIf Atr = "A" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "O" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "W" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "R" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             ElseIf Atr = "T" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("T", Convert.ToString(StrData))
+                RetData = TimerSelect("T", StrData)
             ElseIf Atr = "M" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("M", Convert.ToString(StrData))
+                RetData = TimerSelect("M", StrData)
             ElseIf Atr = "D" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleRight
-                RetData = TimerSelect("D", Convert.ToString(StrData))
+                RetData = TimerSelect("D", StrData)
             ElseIf Atr = "F" Then
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
                 ' Unlike in RCPD, "F" here is treated as plain text rather than sent to
                 ' TimerSelect.
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
             Else
                 IColumnStyle(I) = DataGridViewContentAlignment.MiddleLeft
-                RetData = ElseSelect(Convert.ToString(StrData.Trim))
+                RetData = ElseSelect(StrData.Trim)
                 MsgBox("予期しない属性です。：" & Atr & " Data:" & RetData, MsgBoxStyle.OkOnly)
             End If
         Else

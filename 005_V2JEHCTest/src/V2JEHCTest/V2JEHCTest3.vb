@@ -162,7 +162,7 @@ Public Class V2JEHCTest3
         gText2 = ""
         ' WC sends one value per format row, taken from RCDataRow. That is the row most recently
         ' built by RCRecv, with any edits made in the grid.
-        For i = 0 To (Convert.ToInt16(RCFMTGrid.Rows.Count) - 1)
+        For i = 0 To RCFMTGrid.Rows.Count - 1
             gText2 &= RCDataRow(i)
         Next i
         Send3()
@@ -554,7 +554,7 @@ Public Class V2JEHCTest3
                                     RetryFC = False
                                 End If
                             Case "RC    ", "WC    "
-                                Dim ColumnLen = Convert.ToInt16(RCFMTGrid.Rows.Count)
+                                Dim ColumnLen = RCFMTGrid.Rows.Count
                                 i = 0
                                 ' An RC or WC reply is a 10-byte header plus one byte per format
                                 ' row. For example, 12 format rows give a 22-byte reply. One
