@@ -225,10 +225,10 @@ Partial Public Class V2JEHCTest2
         Dim i As Integer = 0
         Dim KB As String = UPKB
         Dim HenData As String
-        Dim Loc As Integer
-        Dim knd As Integer
+        Dim DLen As Integer
+        Dim DSsu As Integer
         Dim mzi As Integer
-        Dim mName As String
+        Dim DATR As String
         Dim sVal As Integer
 
         Dim Wms As Integer = CInt(Waitms.Text)
@@ -264,11 +264,11 @@ Partial Public Class V2JEHCTest2
                 ' constructor added the headers. Reordering the header array shifts what these
                 ' reads return.
                 sVal = RCPIFMTDataTable.Rows(i - 5).Item(5)
-                Loc = RCPIFMTDataTable.Rows(i - 5).Item(6)
-                knd = RCPIFMTDataTable.Rows(i - 5).Item(7)
-                mName = RCPIFMTDataTable.Rows(i - 5).Item(8)
+                DLen = RCPIFMTDataTable.Rows(i - 5).Item(6)
+                DSsu = RCPIFMTDataTable.Rows(i - 5).Item(7)
+                DATR = RCPIFMTDataTable.Rows(i - 5).Item(8)
                 HenData = r.Cells(i).Value
-                EDTstr(aSData, HenData, Loc, knd, mName)
+                EDTstr(aSData, HenData, DLen, DSsu, DATR)
                 gText2 += aSData
             Next
 
@@ -313,10 +313,10 @@ Partial Public Class V2JEHCTest2
         Dim i As Integer = 0
         Dim KB As String = UPKB
         Dim HenData As String
-        Dim Loc As Integer
-        Dim knd As Integer
+        Dim DLen As Integer
+        Dim DSsu As Integer
         Dim mzi As Integer
-        Dim mName As String
+        Dim DATR As String
         Dim sVal As Integer
 
         Dim Wms As Integer = CInt(Waitms.Text)
@@ -342,11 +342,11 @@ Partial Public Class V2JEHCTest2
             ' write.
             For i = 3 To r.Cells.Count - 2
                 sVal = RCPDFMTDataTable.Rows(i - 3).Item(5)
-                Loc = RCPDFMTDataTable.Rows(i - 3).Item(6)
-                knd = RCPDFMTDataTable.Rows(i - 3).Item(7)
-                mName = RCPDFMTDataTable.Rows(i - 3).Item(8)
+                DLen = RCPDFMTDataTable.Rows(i - 3).Item(6)
+                DSsu = RCPDFMTDataTable.Rows(i - 3).Item(7)
+                DATR = RCPDFMTDataTable.Rows(i - 3).Item(8)
                 HenData = r.Cells(i).Value
-                EDTstr(aSData, HenData, Loc, knd, mName)
+                EDTstr(aSData, HenData, DLen, DSsu, DATR)
                 gText2 += aSData
             Next
             gText2 += KB
@@ -499,9 +499,9 @@ Partial Public Class V2JEHCTest2
 
     Private Sub BtnMod4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMod4.Click
         ' The submenu form is modal and owned by this form, so this form waits until it closes.
-        Dim V2BELLARENTest4 As New V2JEHCTest4(ComNo, IPAddBox.Text, Port1, "3")
-        V2BELLARENTest4.Owner = Me
-        V2BELLARENTest4.ShowDialog()
+        Dim Form4 As New V2JEHCTest4(ComNo, IPAddBox.Text, Port1, "3")
+        Form4.Owner = Me
+        Form4.ShowDialog()
 
     End Sub
 

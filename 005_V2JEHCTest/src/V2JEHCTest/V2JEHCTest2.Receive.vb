@@ -65,7 +65,7 @@ Partial Public Class V2JEHCTest2
         ' Each format record is 92 bytes: a 10-byte prefix, then the fields from
         ' RCPIFMTTableLength. The field lengths must fit in the remaining 82 bytes. A trailing
         ' partial record can read past the end of the buffer and throw IndexOutOfRangeException.
-        For index3 As Integer = 0 To bytTempBuffer.Length - 1 Step 92
+        For index As Integer = 0 To bytTempBuffer.Length - 1 Step 92
             '繰り返回数は、受け取ったバフッサー長ー１まで、
             RCPIFMTDataRow = RCPIFMTDataTable.NewRow()
             intRecvBufferOffset1 = 10
@@ -74,7 +74,7 @@ Partial Public Class V2JEHCTest2
             ReDim bytReceiveBuffer1(9)
             ix = 0
             Do
-                bytReceiveBuffer1(ix) = bytTempBuffer(index3 + ix)
+                bytReceiveBuffer1(ix) = bytTempBuffer(index + ix)
                 ix += 1
             Loop Until ix = 10
             StringData1 = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
@@ -84,7 +84,7 @@ Partial Public Class V2JEHCTest2
                 ' gives indices 0 to 4, which is five bytes.
                 ReDim bytReceiveBuffer1(RCPIFMTTableLength(ix) - 1)
                 For ix2 = 0 To RCPIFMTTableLength(ix) - 1
-                    bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index3 + ix2)
+                    bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index + ix2)
                 Next
                 ' The grid gets the trimmed text. The log line below keeps the untrimmed text so
                 ' it shows the record at its fixed width.
@@ -120,14 +120,14 @@ Partial Public Class V2JEHCTest2
         Dim StringData1 As String = ""
         ' This uses the same layout as RFRIRecv but with 93-byte records, which leaves 83 bytes
         ' for fields.
-        For index3 As Integer = 0 To bytTempBuffer.Length - 1 Step 93
+        For index As Integer = 0 To bytTempBuffer.Length - 1 Step 93
             '繰り返回数は、受け取ったバフッサー長ー１まで、
             RCPDFMTDataRow = RCPDFMTDataTable.NewRow()
             intRecvBufferOffset1 = 10
             ReDim bytReceiveBuffer1(9)
             ix = 0
             Do
-                bytReceiveBuffer1(ix) = bytTempBuffer(index3 + ix)
+                bytReceiveBuffer1(ix) = bytTempBuffer(index + ix)
                 ix += 1
             Loop Until ix = 10
             StringData1 = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)
@@ -135,7 +135,7 @@ Partial Public Class V2JEHCTest2
             For i1 As Integer = 0 To RCPDFMTTableHeader.Length - 1
                 ReDim bytReceiveBuffer1(RCPDFMTTableLength(ix) - 1)
                 For ix2 = 0 To RCPDFMTTableLength(ix) - 1
-                    bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index3 + ix2)
+                    bytReceiveBuffer1(ix2) = bytTempBuffer(intRecvBufferOffset1 + index + ix2)
                 Next
                 RCPDFMTDataRow.Item(ix) = System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1).Trim
                 StringData1 += System.Text.Encoding.GetEncoding("Shift-JIS").GetString(bytReceiveBuffer1)

@@ -209,10 +209,10 @@ Public Class V2JEHCTest3
             ' A file name that contains spaces keeps only its last word.
             sFiles(i) = s(s.GetUpperBound(0))          '最大要素(ファイル名)を取り出す
         Next
-        Dim ChilledFiles As New ItemPickerForm(sFiles)
-        If ChilledFiles.ShowDialog() = DialogResult.OK Then
-            FTPPicRBox.Text = ChilledFiles.Selection.Trim
-            FTPPicWBox.Text = ChilledFiles.Selection.Trim
+        Dim FilePicker As New ItemPickerForm(sFiles)
+        If FilePicker.ShowDialog() = DialogResult.OK Then
+            FTPPicRBox.Text = FilePicker.Selection.Trim
+            FTPPicWBox.Text = FilePicker.Selection.Trim
         End If
     End Sub
     Private Sub CmdPicR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPicR.Click
