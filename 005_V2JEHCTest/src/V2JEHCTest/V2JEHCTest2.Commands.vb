@@ -209,14 +209,12 @@ Partial Public Class V2JEHCTest2
 
     Private Sub CmdWRI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWRI.Click
 
-        Dim UPKB As String = "A"
-        CmdWRIck(UPKB)
+        CmdWRIck("A")
     End Sub
 
     Private Sub CmdWRI2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWRI2.Click
 
-        Dim UPKB As String = "D"
-        CmdWRIck(UPKB)
+        CmdWRIck("D")
     End Sub
 
     Private Sub CmdWRIck(ByVal UPKB As String)
@@ -299,12 +297,10 @@ Partial Public Class V2JEHCTest2
 
 
     Private Sub CmdWRD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWRD.Click
-        Dim UPKB As String = "A"
-        CmdWRDck(UPKB)
+        CmdWRDck("A")
     End Sub
     Private Sub CmdWRD2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWRD2.Click
-        Dim UPKB As String = "D"
-        CmdWRDck(UPKB)
+        CmdWRDck("D")
     End Sub
 
     Private Sub CmdWRDck(ByVal UPKB As String)
